@@ -1,0 +1,4 @@
+Partial Class Xplosion
+    Inherits System.Windows.Forms.Form
+
+End Class
