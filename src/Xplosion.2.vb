@@ -57,7 +57,7 @@ Partial Public Class Xplosion
         End If
 
     End Sub
-    Private Sub Xplosion_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Xplosion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         Application.EnableVisualStyles()
@@ -141,7 +141,7 @@ Partial Public Class Xplosion
 
     End Sub
 
-    Private Sub Xplosion_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Xplosion_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         If GameState.GameInProgress Then
             Dim Msg As String = "Do you whish to abandon the current game?"

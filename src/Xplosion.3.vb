@@ -44,7 +44,7 @@ Partial Public Class Xplosion
     End Sub
 #End Region
 #Region "Xplosion_MouseEnter"
-    Private Sub Xplosion_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Xplosion_MouseEnter(sender As Object, e As EventArgs) Handles MyBase.MouseEnter
 
         Me.Cursor = Cursors.Default
 
