@@ -157,7 +157,7 @@ Public Class RollBack
             ' the one just used, so picking any of them again brings up the warning.
             SaveGameInstance = SaveGameInstance + 1  'With a restore a new incarnation of the game is created
             MsgBox("Game has been restored to SavePoint " & lw.Text, MsgBoxStyle.Information, "Restore succesvol")
-            Me.Hide()
+            Me.Close()
         Catch ex As Exception
             MsgBox("Unexpected error in Rollback Undo Click Event (Game positions may be corruped): " & vbLf & ex.Message, MsgBoxStyle.Information, "Oops!")
         End Try

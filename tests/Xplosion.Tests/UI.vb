@@ -8,10 +8,15 @@ Imports System.Threading
 ''' </summary>
 Friend Module UI
     Friend ReadOnly Main As Global.Xplosion.Xplosion
+    ''' <summary>What the main form showed when it had loaded: whose turn, the number of available moves and the checked buttons.</summary>
+    Friend ReadOnly AtStart As List(Of String)
 
     Sub New()
-        Dim Config As String = Configuration.ConfigurationManager.OpenExeConfiguration(Configuration.ConfigurationUserLevel.PerUserRoamingAndLocal).FilePath
-        If IO.File.Exists(Config) Then IO.File.Delete(Config)
+        ' A first start: no settings saved by an earlier run of the tests.
+        Dim Local As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        For Each Folder In IO.Directory.GetDirectories(Local).SelectMany(Function(d) IO.Directory.GetDirectories(d, "Xplosion.Tests*"))
+            IO.Directory.Delete(Folder, True)
+        Next
         Dim Starter As New Thread(Sub() Global.Xplosion.My.MyProject.Application.Run(New String() {}))
         Starter.SetApartmentState(ApartmentState.STA)
         Starter.IsBackground = True
@@ -21,8 +26,17 @@ Friend Module UI
             Dim Shown = Application.OpenForms.OfType(Of Global.Xplosion.Xplosion)().FirstOrDefault()
             ' The form's Load runs once its window is shown; the board is set up when the list is filled.
             Dim Loaded As Boolean = False
-            If Shown IsNot Nothing AndAlso Shown.IsHandleCreated Then Shown.Invoke(Sub() Loaded = Shown.cmbselectveld.Items.Count > 0)
+            Dim Seen As New List(Of String)
+            If Shown IsNot Nothing AndAlso Shown.IsHandleCreated Then
+                Shown.Invoke(Sub()
+                                 Loaded = Shown.cmbselectveld.Items.Count > 0
+                                 Seen.Add(Shown.play_group.Text)
+                                 Seen.Add(CStr(Shown.cmbselectveld.Items.Count))
+                                 Seen.AddRange(From Button In {Shown.group_opponent, Shown.group_response, Shown.group_speed}.SelectMany(Function(g) g.Controls.OfType(Of RadioButton)()) Where Button.Checked Select Button.Name)
+                             End Sub)
+            End If
             If Loaded Then
+                AtStart = Seen
                 Main = Shown
                 Exit Do
             End If
@@ -63,12 +77,31 @@ Friend Module UI
         Return Captions
     End Function
 
-    ''' <summary>Starts a new game with no game running, the board empty and White to move.</summary>
+    ''' <summary>
+    ''' Starts a new game against the opponent with no delays, the board empty and White to move.
+    ''' </summary>
     Friend Sub NewGame(Opponent As RadioButton)
         Run(Sub()
+                Main.rb_immediate.Checked = True
+                Main.rb_immediate_response.Checked = True
                 Global.Xplosion.GameState.GameInProgress = False
+                Global.Xplosion.GameState.Autoplay = False
                 Opponent.Checked = True
                 Main.btn_new_game.PerformClick()
             End Sub)
     End Sub
+
+    ''' <summary>Picks each square in "Available moves" and clicks "Move to ..", in turn.</summary>
+    Friend Sub Play(ParamArray Squares As String())
+        For Each Square In Squares
+            Main.cmbselectveld.SelectedItem = Square
+            Main.btn_make_move.PerformClick()
+        Next
+    End Sub
+
+    ''' <summary>The owner and the stones of a square.</summary>
+    Friend Function Field(Square As String) As String
+        Dim Veld = Global.Xplosion.GameState.MatrixPos(Global.Xplosion.MainMod.MatrixPos4KwadrantMember(Square))
+        Return Veld.Kleur & " " & Veld.Waarde
+    End Function
 End Module
