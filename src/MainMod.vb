@@ -145,6 +145,7 @@ Module MainMod
                 Else
 
                     CurrentPlayer = "Wit"
+                    WhiteWaiting4Move = True
                     Xplosion.pctCurrKleur.Image = graphics.pctwit.Image
                     Xplosion.play_group.Text = "Player White select and make your move:"
                     MoveInProgress = False

@@ -21,8 +21,7 @@ Public Class PlayTests
                    Assert.Equal("Wit", CurrentPlayer)
                End Sub)
         ' A1 reaches its capacity of 2 and explodes into A2 and B1: Black's only square is taken.
-        Dim Answered = UI.Answering(Sub() UI.Play("A1"), "Yes")
-        Assert.Equal({"Game Over"}, Answered)
+        Assert.Equal({"Game Over: Player Wit has won!" & vbLf & "Play Again?"}, UI.Answering(Sub() UI.Play("A1"), UI.Click("Yes")))
         UI.Run(Sub()
                    Assert.Equal("Wit", CurrentPlayer)
                    Assert.Equal("", UI.Main.txt_white.Text)
@@ -36,7 +35,7 @@ Public Class PlayTests
     Public Sub DecliningPlayAgainStopsPlay()
         UI.NewGame(UI.Main.rb_man_to_man)
         UI.Run(Sub() UI.Play("A1", "A2"))
-        Assert.Equal({"Game Over"}, UI.Answering(Sub() UI.Play("A1"), "No"))
+        Assert.Single(UI.Answering(Sub() UI.Play("A1"), UI.Click("No")))
         UI.Run(Sub()
                    Assert.Equal("Wit 2", UI.Field("A2"))
                    Assert.False(UI.Main.play_group.Enabled)

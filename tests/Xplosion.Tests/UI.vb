@@ -44,38 +44,54 @@ Friend Module UI
         Loop
     End Sub
 
-    ''' <summary>Runs the steps on the program's thread.</summary>
+    ''' <summary>Runs the steps on the program's thread; a step that never returns fails the test.</summary>
     Friend Sub Run(Steps As Action)
-        Main.Invoke(Steps)
+        Dim Running As IAsyncResult = Main.BeginInvoke(Steps)
+        If Not Running.AsyncWaitHandle.WaitOne(120000) Then Throw New TimeoutException("The program did not return to its window.")
+        Main.EndInvoke(Running)
     End Sub
 
     ''' <summary>
-    ''' Runs the steps on the program's thread and answers each message box they raise, in turn,
-    ''' with the given buttons. Returns the captions of the message boxes that were answered.
+    ''' Runs the steps and answers each dialog they open, in turn, as given. Returns each dialog's
+    ''' caption and message.
     ''' </summary>
-    Friend Function Answering(Steps As Action, ParamArray Buttons As String()) As List(Of String)
-        Dim Captions As New List(Of String)
-        Main.Invoke(Sub()
-                        Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 100}
-                        AddHandler Clicker.Tick,
-                            Sub()
-                                For Each Box As Form In Application.OpenForms.OfType(Of Form)().ToList()
-                                    If Box Is Main OrElse Not Box.Modal OrElse Captions.Count >= Buttons.Length Then Continue For
-                                    Dim Answer As Button = Box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = Buttons(Captions.Count))
-                                    If Answer Is Nothing Then Continue For
-                                    Captions.Add(Box.Text)
-                                    Answer.PerformClick()
-                                Next
-                            End Sub
-                        Clicker.Start()
-                        Try
-                            Steps()
-                        Finally
-                            Clicker.Dispose()
-                        End Try
-                    End Sub)
-        Return Captions
+    Friend Function Answering(Steps As Action, ParamArray Answers As Action(Of Form)()) As List(Of String)
+        Dim Shown As New List(Of String)
+        Dim Handled As New List(Of Form)
+        Run(Sub()
+                Dim Watcher As New System.Windows.Forms.Timer With {.Interval = 20}
+                AddHandler Watcher.Tick,
+                    Sub()
+                        For Each Box In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Modal AndAlso Not Handled.Contains(f)).ToList()
+                            If Handled.Count >= Answers.Length Then Exit For
+                            Handled.Add(Box)
+                            Dim Message = Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                            Shown.Add(Box.Text & ": " & If(Message Is Nothing, "", CStr(Message.GetValue(Box))))
+                            Dim Answer = Answers(Handled.Count - 1)
+                            ' Answered from the message loop, so that a dialog the answer opens is seen too.
+                            Main.BeginInvoke(Sub() Answer(Box))
+                        Next
+                    End Sub
+                Watcher.Start()
+                Try
+                    Steps()
+                Finally
+                    Watcher.Dispose()
+                End Try
+            End Sub)
+        Return Shown
     End Function
+
+    ''' <summary>An answer that clicks the dialog's button with this text.</summary>
+    Friend Function Click(Text As String) As Action(Of Form)
+        Return Sub(Box) Box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = Text).PerformClick()
+    End Function
+
+    ''' <summary>Raises a mouse event of a square as the pointer does.</summary>
+    Friend Sub Mouse(Square As String, Raise As String, e As EventArgs)
+        Dim Box = Main.Controls.OfType(Of PictureBox)().First(Function(p) CStr(p.Tag) = Square)
+        GetType(Control).GetMethod(Raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {e})
+    End Sub
 
     ''' <summary>
     ''' Starts a new game against the opponent with no delays, the board empty and White to move.
