@@ -58,6 +58,7 @@ Friend Module UI
     Friend Function Answering(Steps As Action, ParamArray Answers As Action(Of Form)()) As List(Of String)
         Dim Shown As New List(Of String)
         Dim Handled As New List(Of Form)
+        Dim Failed As Exception = Nothing
         Run(Sub()
                 Dim Watcher As New System.Windows.Forms.Timer With {.Interval = 20}
                 AddHandler Watcher.Tick,
@@ -69,7 +70,14 @@ Friend Module UI
                             Shown.Add(Box.Text & ": " & If(Message Is Nothing, "", CStr(Message.GetValue(Box))))
                             Dim Answer = Answers(Handled.Count - 1)
                             ' Answered from the message loop, so that a dialog the answer opens is seen too.
-                            Main.BeginInvoke(Sub() Answer(Box))
+                            Main.BeginInvoke(Sub()
+                                                 Try
+                                                     Answer(Box)
+                                                 Catch Failure As Exception
+                                                     Failed = If(Failed, Failure)
+                                                     Box.Close()
+                                                 End Try
+                                             End Sub)
                         Next
                     End Sub
                 Watcher.Start()
@@ -79,6 +87,7 @@ Friend Module UI
                     Watcher.Dispose()
                 End Try
             End Sub)
+        If Failed IsNot Nothing Then Throw New Exception("An answer to a dialog failed.", Failed)
         Return Shown
     End Function
 
