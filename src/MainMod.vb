@@ -43,6 +43,7 @@ Module MainMod
         Xplosion.btn_make_move.Enabled = True
         Xplosion.cmbselectveld.Enabled = True
         WhiteWaiting4Move = True
+        BlackWaiting4Move = False
         BlackHasMadeaMove = False
 
         VulBeschikbaarVeldCombo()

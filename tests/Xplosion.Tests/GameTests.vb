@@ -31,16 +31,18 @@ Public Class GameTests
     <Fact>
     Public Sub NewGameAsksWhenAGameIsRunningThenResetsTheBoard()
         UI.NewGame(UI.Main.rb_man_to_man)
-        UI.Run(Sub() UI.Play("A1", "B2"))
+        UI.Run(Sub() UI.Play("A1"))
         Assert.Equal({"Game interrupted by user: Realy stop current game and reset board?"}, UI.Answering(Sub() UI.Main.btn_new_game.PerformClick(), UI.Click("No")))
-        UI.Run(Sub() Assert.Equal("Zwart 1", UI.Field("B2")))
+        UI.Run(Sub() Assert.Equal("Wit 1", UI.Field("A1")))
         Assert.Single(UI.Answering(Sub() UI.Main.btn_new_game.PerformClick(), UI.Click("Yes")))
         UI.Run(Sub()
                    Assert.Equal("Geen 0", UI.Field("A1"))
-                   Assert.Equal("Geen 0", UI.Field("B2"))
-                   Assert.Equal("", UI.Main.txt_black.Text)
+                   Assert.Equal("", UI.Main.txt_white.Text)
                    Assert.Equal("Wit", CurrentPlayer)
                    Assert.False(GameInProgress)
+                   ' Black no longer waits: choosing a computer now makes no move.
+                   UI.Main.rb_mister_random.Checked = True
+                   Assert.Equal(0, AantalWit() + AantalZwart())
                End Sub)
     End Sub
 

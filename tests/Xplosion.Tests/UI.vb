@@ -111,8 +111,8 @@ Friend Module UI
                 Main.rb_immediate_response.Checked = True
                 Global.Xplosion.GameState.GameInProgress = False
                 Global.Xplosion.GameState.Autoplay = False
-                Opponent.Checked = True
                 Main.btn_new_game.PerformClick()
+                Opponent.Checked = True
             End Sub)
     End Sub
 
