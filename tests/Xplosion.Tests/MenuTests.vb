@@ -1,0 +1,30 @@
+''' <summary>Help > View Help, Ctrl+F1 and Help > About.</summary>
+Public Class MenuTests
+
+    <Fact>
+    Public Sub TheHelpFileLiesBesideTheProgramAndOpensFromTheMenuAndCtrlF1()
+        Dim HelpFile = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(Global.Xplosion.Xplosion).Assembly.CodeBase).LocalPath), "Xplosion.chm")
+        Assert.Equal("ITSF", Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(HelpFile), 0, 4))
+        ' Mono hands the help file to the viewer that MONO_HELP_VIEWER names, and says so in a message when it cannot.
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "true")
+        Dim Shown = UI.Answering(Sub()
+                                     UI.Main.ViewHelpToolStripMenuItem.PerformClick()
+                                     GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(UI.Main, {New KeyEventArgs(Keys.Control Or Keys.F1)})
+                                 End Sub, UI.Click("OK"), UI.Click("OK"))
+        Assert.Empty(Shown)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTitleVersionAndCopyrightAndOKClosesIt()
+        Dim Labels As New List(Of String)
+        Dim Shown = UI.Answering(Sub() UI.Main.AboutExplosionToolStripMenuItem.PerformClick(),
+                                 Sub(Box)
+                                     Dim About = CType(Box, Global.Xplosion.frmAbout)
+                                     Labels.AddRange({About.lbl_title.Text, About.lbl_version.Text, About.lbl_copyright.Text})
+                                     About.btn_ok.PerformClick()
+                                 End Sub)
+        Assert.Equal({"About Xplosion: "}, Shown)
+        Assert.Equal({"Xplosion", "Version 1.0.0.0", "Copyright © Xplosion"}, Labels)
+        UI.Run(Sub() Assert.False(Application.OpenForms.OfType(Of Global.Xplosion.frmAbout)().Any()))
+    End Sub
+End Class
