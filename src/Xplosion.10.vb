@@ -109,7 +109,7 @@ Partial Public Class Xplosion
     ''' left.
     ''' </summary>
     Private Sub vG8_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileG8.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -182,7 +182,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vH1_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH1.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     Private Sub vH1_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH1.MouseDown
@@ -245,7 +245,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vH2_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH2.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     Private Sub vH2_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH2.MouseDown
@@ -308,7 +308,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vH3_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH3.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     Private Sub vH3_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH3.MouseDown
@@ -371,7 +371,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vH4_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH4.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     Private Sub vH4_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH4.MouseDown
@@ -434,7 +434,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vH5_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH5.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     Private Sub vH5_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH5.MouseDown
@@ -497,7 +497,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vH6_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH6.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     Private Sub vH6_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH6.MouseDown
@@ -560,7 +560,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vH7_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH7.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
 End Class

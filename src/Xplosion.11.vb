@@ -85,7 +85,7 @@ Partial Public Class Xplosion
 
     Private Sub vH8_Mouseleave(sender As Object, e As System.EventArgs) Handles TileH8.MouseLeave
         ' Leaving the field always hides the frame.
-        focuskader.Visible = False
+        HideFocusFrame()
 
 
     End Sub

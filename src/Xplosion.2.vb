@@ -57,6 +57,24 @@ Partial Public Class Xplosion
         End If
 
     End Sub
+    ''' <summary>
+    ''' The frame lies over the square it marks, so a click on it is handed on to that square's
+    ''' own MouseDown handler.
+    ''' </summary>
+    Private Sub focuskader_MouseDown(sender As Object, e As MouseEventArgs) Handles focuskader.MouseDown
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(focuskader.Parent, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Hides the frame once the pointer has left the square it marks. The frame lies over that
+    ''' square, so the square also reports a leave when the frame shows under the pointer; hiding
+    ''' the frame then would have the square entered and the frame shown again, without end.
+    ''' </summary>
+    Private Sub HideFocusFrame() Handles focuskader.MouseLeave
+        Dim Square As Control = focuskader.Parent
+        If Not Square.ClientRectangle.Contains(Square.PointToClient(MousePosition)) Then focuskader.Visible = False
+    End Sub
+
     Private Sub Xplosion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
@@ -73,14 +91,15 @@ Partial Public Class Xplosion
 
         Dim BlackIcon As System.Drawing.Icon
         ' Turns the small cursor images into icon handles, so the cursor can show whose turn it
-        ' is.
+        ' is. Mono takes such a handle for an X cursor that does not exist and floods the window
+        ' with errors until it stops answering the mouse, so under Mono the default cursor stays.
         Dim BlackBitmap As New System.Drawing.Bitmap(My.Forms.graphics.black_cursor_small.Image)
         BlackIcon = System.Drawing.Icon.FromHandle(BlackBitmap.GetHicon)
-        GameState.BlackCursor = New Cursor(BlackIcon.Handle)
+        If Type.GetType("Mono.Runtime") Is Nothing Then GameState.BlackCursor = New Cursor(BlackIcon.Handle)
         Dim WhiteIcon As System.Drawing.Icon
         Dim WhiteBitmap As New System.Drawing.Bitmap(My.Forms.graphics.white_cursor_small.Image)
         WhiteIcon = System.Drawing.Icon.FromHandle(WhiteBitmap.GetHicon)
-        GameState.WhiteCursor = New Cursor(WhiteIcon.Handle)
+        If Type.GetType("Mono.Runtime") Is Nothing Then GameState.WhiteCursor = New Cursor(WhiteIcon.Handle)
 
 
         ' The delay is stored as a string. Any value other than "500", "250" or "125" falls back

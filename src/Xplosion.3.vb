@@ -311,7 +311,7 @@ Partial Public Class Xplosion
 #Region "vA1_Mouseleave"
     Private Sub vA1_Mouseleave(sender As Object, e As EventArgs) Handles pictureA1.MouseLeave
         ' Leaving a square hides the frame, so it never stays on a square the pointer has left.
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 #End Region
 #Region "vA1_MouseDown"
@@ -403,7 +403,7 @@ Partial Public Class Xplosion
 #End Region
 #Region "vA2_Mouseleave"
     Private Sub vA2_Mouseleave(sender As Object, e As EventArgs) Handles pictureA2.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 #End Region
 #Region "vA2_MouseDown"
@@ -473,7 +473,7 @@ Partial Public Class Xplosion
 #End Region
 #Region "vA3_Mouseleave"
     Private Sub vA3_Mouseleave(sender As Object, e As EventArgs) Handles pictureA3.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 #End Region
 #Region "vA3_MouseDown"
@@ -538,7 +538,7 @@ Partial Public Class Xplosion
 #End Region
 #Region "vA4_Mouseleave"
     Private Sub vA4_Mouseleave(sender As Object, e As EventArgs) Handles pictureA4.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 #End Region
 #Region "vA4_MouseDown"
@@ -602,7 +602,7 @@ Partial Public Class Xplosion
 #End Region
 #Region "vA5_Mouseleave"
     Private Sub vA5_Mouseleave(sender As Object, e As EventArgs) Handles pictureA5.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 #End Region
 #Region "vA5_MouseDown"
@@ -666,7 +666,7 @@ Partial Public Class Xplosion
 #End Region
 #Region "vA6_Mouseleave"
     Private Sub vA6_Mouseleave(sender As Object, e As EventArgs) Handles pictureA6.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 #End Region
 #Region "vA6_MouseDown"
@@ -730,7 +730,7 @@ Partial Public Class Xplosion
 #End Region
 #Region "vA7_Mouseleave"
     Private Sub vA7_Mouseleave(sender As Object, e As EventArgs) Handles pictureA7.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 #End Region
 

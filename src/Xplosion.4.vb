@@ -109,7 +109,7 @@ Partial Public Class Xplosion
     Private Sub vA8_Mouseleave(sender As Object, e As EventArgs) Handles pictureA8.MouseLeave
         ' Hiding the frame on leave keeps it off squares the pointer has left, and lets the next
         ' hover on another square re-evaluate.
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same mouse logic as A7, copied per square. A change to the blocking rule, the move step or
@@ -186,7 +186,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vB1_Mouseleave(sender As Object, e As EventArgs) Handles pictureB1.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Copy of the per-square mouse logic for B1; keep it in step with the other squares.
@@ -257,7 +257,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vB2_Mouseleave(sender As Object, e As EventArgs) Handles pictureB2.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Copy of the per-square mouse logic for B2; keep it in step with the other squares.
@@ -323,7 +323,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vB3_Mouseleave(sender As Object, e As EventArgs) Handles pictureB3.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Copy of the per-square mouse logic for B3; keep it in step with the other squares.
@@ -389,7 +389,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vB4_Mouseleave(sender As Object, e As EventArgs) Handles pictureB4.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Copy of the per-square mouse logic for B4; keep it in step with the other squares.
@@ -454,7 +454,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vB5_Mouseleave(sender As Object, e As EventArgs) Handles pictureB5.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Copy of the per-square mouse logic for B5; keep it in step with the other squares.
@@ -519,7 +519,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vB6_Mouseleave(sender As Object, e As EventArgs) Handles pictureB6.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Copy of the per-square mouse logic for B6; keep it in step with the other squares.
@@ -585,7 +585,7 @@ Partial Public Class Xplosion
     End Sub
     Private Sub vB7_Mouseleave(sender As Object, e As EventArgs) Handles pictureB7.MouseLeave
         ' Hiding the frame on leave lets the next square's hover re-evaluate.
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
 End Class

@@ -83,7 +83,7 @@ Partial Public Class Xplosion
     Private Sub vB8_Mouseleave(sender As Object, e As EventArgs) Handles pictureB8.MouseLeave
         ' Hiding the frame on leave keeps it from staying on a square the pointer has left. It
         ' also lets the next MouseHover re-run the check.
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same logic as the other squares' MouseDown handlers. Keep all copies identical.
@@ -141,7 +141,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vC1_Mouseleave(sender As Object, e As EventArgs) Handles pictureC1.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same logic as the other squares' MouseDown handlers. Keep all copies identical.
@@ -196,7 +196,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vC2_Mouseleave(sender As Object, e As EventArgs) Handles pictureC2.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same logic as the other squares' MouseDown handlers. Keep all copies identical.
@@ -251,7 +251,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vC3_Mouseleave(sender As Object, e As EventArgs) Handles pictureC3.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same logic as the other squares' MouseDown handlers. Keep all copies identical.
@@ -306,7 +306,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vC4_Mouseleave(sender As Object, e As EventArgs) Handles pictureC4.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same logic as the other squares' MouseDown handlers. Keep all copies identical.
@@ -361,7 +361,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vC5_Mouseleave(sender As Object, e As EventArgs) Handles pictureC5.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same logic as the other squares' MouseDown handlers. Keep all copies identical.
@@ -416,7 +416,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vC6_Mouseleave(sender As Object, e As EventArgs) Handles pictureC6.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same logic as the other squares' MouseDown handlers. Keep all copies identical.
@@ -471,6 +471,6 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(veld)
     End Sub
     Private Sub vC7_Mouseleave(sender As Object, e As EventArgs) Handles pictureC7.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 End Class

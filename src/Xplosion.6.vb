@@ -67,7 +67,7 @@ Partial Public Class Xplosion
 	''' cursor.
 	''' </summary>
 	Private Sub vC8_Mouseleave(sender As Object, e As EventArgs) Handles pictureC8.MouseLeave
-		Focuskader.Visible = False
+		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Same rules as vC7_MouseDown: guard first, then a move or a warning on left click, and field
@@ -115,7 +115,7 @@ Partial Public Class Xplosion
 	End Sub
 
 	Private Sub vD1_Mouseleave(sender As Object, e As EventArgs) Handles TileD1.MouseLeave
-		Focuskader.Visible = False
+		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Same guard and branches as the other squares. Keep them in step.
@@ -157,7 +157,7 @@ Partial Public Class Xplosion
 	End Sub
 
 	Private Sub vD2_Mouseleave(sender As Object, e As EventArgs) Handles TileD2.MouseLeave
-		Focuskader.Visible = False
+		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Mirrors the other square handlers. A change in one must be copied to each.
@@ -196,7 +196,7 @@ Partial Public Class Xplosion
 	End Sub
 
 	Private Sub vD3_Mouseleave(sender As Object, e As EventArgs) Handles TileD3.MouseLeave
-		Focuskader.Visible = False
+		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Same body as the other squares. The only difference is the control in Handles.
@@ -235,7 +235,7 @@ Partial Public Class Xplosion
 	End Sub
 
 	Private Sub vD4_Mouseleave(sender As Object, e As EventArgs) Handles TileD4.MouseLeave
-		Focuskader.Visible = False
+		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Same body as the other squares. The only difference is the control in Handles.
@@ -274,7 +274,7 @@ Partial Public Class Xplosion
 	End Sub
 
 	Private Sub vD5_Mouseleave(sender As Object, e As EventArgs) Handles pictureD5.MouseLeave
-		Focuskader.Visible = False
+		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Same body as the other squares. The only difference is the control in Handles.
@@ -313,7 +313,7 @@ Partial Public Class Xplosion
 	End Sub
 
 	Private Sub vD6_Mouseleave(sender As Object, e As EventArgs) Handles pictureD6.MouseLeave
-		Focuskader.Visible = False
+		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Same body as the other squares. The only difference is the control in Handles.
@@ -356,7 +356,7 @@ Partial Public Class Xplosion
 	End Sub
 
 	Private Sub vD7_Mouseleave(sender As Object, e As EventArgs) Handles pictureD7.MouseLeave
-		Focuskader.Visible = False
+		HideFocusFrame()
 	End Sub
 
 End Class

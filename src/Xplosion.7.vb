@@ -100,7 +100,7 @@ Partial Public Class Xplosion
     ''' square.
     ''' </summary>
     Private Sub vD8_Mouseleave(sender As Object, e As EventArgs) Handles TileD8.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -175,7 +175,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vE1_Mouseleave(sender As Object, e As EventArgs) Handles CellE1.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -241,7 +241,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vE2_Mouseleave(sender As Object, e As EventArgs) Handles CellE2.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -308,7 +308,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vE3_Mouseleave(sender As Object, e As EventArgs) Handles CellE3.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -376,7 +376,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vE4_Mouseleave(sender As Object, e As EventArgs) Handles CellE4.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -443,7 +443,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vE5_Mouseleave(sender As Object, e As EventArgs) Handles CellE5.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -510,7 +510,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vE6_Mouseleave(sender As Object, e As EventArgs) Handles CellE6.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -583,7 +583,7 @@ Partial Public Class Xplosion
     ''' Hides the shared frame, so hover handlers on other squares act again.
     ''' </summary>
     Private Sub vE7_Mouseleave(sender As Object, e As EventArgs) Handles CellE7.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
 End Class

@@ -81,7 +81,7 @@ Partial Public Class Xplosion
     'Vakje E8 Mouseleave
     Private Sub vE8_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CellE8.MouseLeave
         ' Hiding the frame here makes the next hover on a square run SetDropToegestaanJN again.
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     'Vakje E8 Pressed
     Private Sub vE8_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CellE8.MouseDown
@@ -142,7 +142,7 @@ Partial Public Class Xplosion
 
     Private Sub vF1_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CellF1.MouseLeave
         ' Lets the next hover re-run the check.
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     'Vakje F1 Pressed
@@ -202,7 +202,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vF2_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF2.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     'Vakje F2 Pressed
@@ -261,7 +261,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vF3_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF3.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     'Vakje F3 Pressed
@@ -318,7 +318,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vF4_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF4.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     'Vakje F4 Pressed
@@ -375,7 +375,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vF5_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF5.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     'Vakje F5 Pressed
@@ -432,7 +432,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vF6_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF6.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     'Vakje F6 Pressed
@@ -490,7 +490,7 @@ Partial Public Class Xplosion
 
     Private Sub vF7_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF7.MouseLeave
         ' Lets the next hover re-run the check.
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
 End Class

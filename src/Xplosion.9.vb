@@ -108,7 +108,7 @@ Partial Public Class Xplosion
     ''' square's frame is still visible.
     ''' </summary>
     Private Sub vF8_Mouseleave(sender As Object, e As EventArgs) Handles CellF8.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vF8: opponent and turn gate, move-in-progress gate,
@@ -175,7 +175,7 @@ Partial Public Class Xplosion
     ''' Hiding the frame here lets a later hover check a square again.
     ''' </summary>
     Private Sub vG1_Mouseleave(sender As Object, e As EventArgs) Handles TileG1.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vG1.
@@ -241,7 +241,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vG2_Mouseleave(sender As Object, e As EventArgs) Handles TileG2.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -310,7 +310,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vG3_Mouseleave(sender As Object, e As EventArgs) Handles TileG3.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vG3.
@@ -378,7 +378,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vG4_Mouseleave(sender As Object, e As EventArgs) Handles TileG4.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -447,7 +447,7 @@ Partial Public Class Xplosion
     End Sub
 
     Private Sub vG5_Mouseleave(sender As Object, e As EventArgs) Handles TileG5.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -517,7 +517,7 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(vak)
     End Sub
     Private Sub vG6_Mouseleave(sender As Object, e As EventArgs) Handles TileG6.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
     ''' <summary>
@@ -590,7 +590,7 @@ Partial Public Class Xplosion
     ''' Hiding the frame on leave lets the next hover on a square run the drop check again.
     ''' </summary>
     Private Sub vG7_Mouseleave(sender As Object, e As EventArgs) Handles TileG7.MouseLeave
-        focuskader.Visible = False
+        HideFocusFrame()
     End Sub
 
 #End Region

@@ -12,10 +12,15 @@ Public Class MouseTests
                    UI.Mouse("C3", "OnMouseEnter", EventArgs.Empty)
                    Assert.True(UI.Main.focuskader.Visible)
                    Assert.Equal("C3", UI.Main.focuskader.Parent.Tag)
+                   ' The frame lies under the pointer, and the square reports a leave: the frame stays.
+                   Cursor.Position = UI.Main.focuskader.Parent.PointToScreen(New Drawing.Point(20, 20))
+                   UI.Mouse("C3", "OnMouseLeave", EventArgs.Empty)
+                   Assert.True(UI.Main.focuskader.Visible)
                    UI.Mouse("C3", "OnMouseDown", LeftClick)
                    Assert.Equal("C3", UI.Main.txt_white.Text)
                    Assert.Equal("Wit 1", UI.Field("C3"))
                    Assert.Equal("Zwart", CurrentPlayer)
+                   Cursor.Position = New Drawing.Point(0, 0)
                    UI.Mouse("C3", "OnMouseLeave", EventArgs.Empty)
                    ' Black may not enter White's square: no frame, and a click is refused.
                    UI.Mouse("C3", "OnMouseEnter", EventArgs.Empty)

@@ -96,9 +96,13 @@ Friend Module UI
         Return Sub(Box) Box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = Text).PerformClick()
     End Function
 
-    ''' <summary>Raises a mouse event of a square as the pointer does.</summary>
+    ''' <summary>
+    ''' Raises a mouse event of a square as the pointer does: a button goes to what lies on top
+    ''' at that point of the square.
+    ''' </summary>
     Friend Sub Mouse(Square As String, Raise As String, e As EventArgs)
-        Dim Box = Main.Controls.OfType(Of PictureBox)().First(Function(p) CStr(p.Tag) = Square)
+        Dim Box As Control = Main.Controls.OfType(Of PictureBox)().First(Function(p) CStr(p.Tag) = Square)
+        If TypeOf e Is MouseEventArgs Then Box = If(Box.GetChildAtPoint(CType(e, MouseEventArgs).Location), Box)
         GetType(Control).GetMethod(Raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {e})
     End Sub
 
