@@ -221,7 +221,7 @@ Partial Public Class Xplosion
 
     Private Sub Xplosion_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Only Ctrl+F1 opens the help; F1 alone is ignored here.
-        If e.Control And e.KeyValue = Keys.F1 Then
+        If e.Control And e.KeyCode = Keys.F1 Then
 
 
             Dim exeName As String = System.Environment.GetCommandLineArgs(0)

@@ -5,13 +5,15 @@ Public Class MenuTests
     Public Sub TheHelpFileLiesBesideTheProgramAndOpensFromTheMenuAndCtrlF1()
         Dim HelpFile = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(Global.Xplosion.Xplosion).Assembly.CodeBase).LocalPath), "Xplosion.chm")
         Assert.Equal("ITSF", Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(HelpFile), 0, 4))
-        ' Mono hands the help file to the viewer that MONO_HELP_VIEWER names, and says so in a message when it cannot.
-        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "true")
+        ' Mono hands the help file to the viewer that MONO_HELP_VIEWER names; one that is not
+        ' there makes Mono say so, naming the file it was given.
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "no-such-help-viewer")
         Dim Shown = UI.Answering(Sub()
                                      UI.Main.ViewHelpToolStripMenuItem.PerformClick()
                                      GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(UI.Main, {New KeyEventArgs(Keys.Control Or Keys.F1)})
                                  End Sub, UI.Click("OK"), UI.Click("OK"))
-        Assert.Empty(Shown)
+        Assert.Equal(2, Shown.Count)
+        Assert.All(Shown, Sub(Message) Assert.Contains("Xplosion.chm", Message))
     End Sub
 
     <Fact>
