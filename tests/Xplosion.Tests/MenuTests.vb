@@ -10,7 +10,7 @@ Public Class MenuTests
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "no-such-help-viewer")
         Dim Shown = UI.Answering(Sub()
                                      UI.Main.ViewHelpToolStripMenuItem.PerformClick()
-                                     GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(UI.Main, {New KeyEventArgs(Keys.Control Or Keys.F1)})
+                                     UI.Send(UI.Main, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.F1))
                                  End Sub, UI.Click("OK"), UI.Click("OK"))
         Assert.Equal(2, Shown.Count)
         Assert.All(Shown, Sub(Message) Assert.Contains("Xplosion.chm", Message))

@@ -103,7 +103,12 @@ Friend Module UI
     Friend Sub Mouse(Square As String, Raise As String, e As EventArgs)
         Dim Box As Control = Main.Controls.OfType(Of PictureBox)().First(Function(p) CStr(p.Tag) = Square)
         If TypeOf e Is MouseEventArgs Then Box = If(Box.GetChildAtPoint(CType(e, MouseEventArgs).Location), Box)
-        GetType(Control).GetMethod(Raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {e})
+        Send(Box, Raise, e)
+    End Sub
+
+    ''' <summary>Raises an event of a control through its protected On.. method, as its window does.</summary>
+    Friend Sub Send(Target As Control, Raise As String, e As EventArgs)
+        GetType(Control).GetMethod(Raise, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {e})
     End Sub
 
     ''' <summary>

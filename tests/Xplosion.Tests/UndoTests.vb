@@ -9,7 +9,7 @@ Public Class UndoTests
                    Dim Row = Dialog.lv.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = Id)
                    Dialog.lv.SelectedItems.Clear()
                    Row.Selected = True
-                   Dialog.lv.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.lv, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                   UI.Send(Dialog.lv, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                    Check(Dialog)
                    If Button = "Undo" Then Dialog.btn_undo.PerformClick() Else Dialog.btn_cancel.PerformClick()
                End Sub
