@@ -24,6 +24,8 @@ Module MainMod
         ' Clearing this makes the next SetRestorePoint start a fresh array, and makes
         ' SelecteerRestorePoint report that no points exist.
         RestorePoints = Nothing
+        ' Frees every saved board: a slot is free while its RIX_ID is 0.
+        ReDim MatrixPosSaved(19, 63)
         RunningAnimation = False
         AantalWhiteMoves = 0
         AantalBlackMoves = 0
@@ -34,11 +36,14 @@ Module MainMod
 
         Xplosion.txt_white.Text = ""
         Xplosion.txt_black.Text = ""
+        Xplosion.txt_white_count.Text = ""
+        Xplosion.txt_black_count.Text = ""
         ' The board and MatrixPos must be rebuilt before VulBeschikbaarVeldCombo reads them.
         ' CurrentPlayer must be set first as well, because the combo is filtered on it.
         ResetBoard()
         InitMatrixPos()
         Xplosion.pctCurrKleur.Image = graphics.pctwit.Image
+        Xplosion.play_group.Text = "Player White select and make your move:"
         Xplosion.play_group.Enabled = True
         Xplosion.btn_make_move.Enabled = True
         Xplosion.cmbselectveld.Enabled = True

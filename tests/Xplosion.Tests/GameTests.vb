@@ -37,7 +37,7 @@ Public Class GameTests
         Assert.Single(UI.Answering(Sub() UI.Main.btn_new_game.PerformClick(), UI.Click("Yes")))
         UI.Run(Sub()
                    Assert.Equal("Geen 0", UI.Field("A1"))
-                   Assert.Equal("", UI.Main.txt_white.Text)
+                   Assert.Equal({"", "", "Player White select and make your move:"}, {UI.Main.txt_white.Text, UI.Main.txt_white_count.Text, UI.Main.play_group.Text})
                    Assert.Equal("Wit", CurrentPlayer)
                    Assert.False(GameInProgress)
                    ' Black no longer waits: choosing a computer now makes no move.

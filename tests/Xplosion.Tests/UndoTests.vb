@@ -47,6 +47,16 @@ Public Class UndoTests
     End Sub
 
     <Fact>
+    Public Sub UndoInASecondGameRestoresThatGamesBoard()
+        UI.NewGame(UI.Main.rb_man_to_man)
+        UI.Run(Sub() UI.Play("A1", "A2"))
+        Assert.Single(UI.Answering(Sub() UI.Main.btn_new_game.PerformClick(), UI.Click("Yes")))
+        UI.Run(Sub() UI.Play("C3", "H8", "C3"))
+        UI.Answering(Sub() UI.Main.btn_undo.PerformClick(), Pick("2", Sub(Dialog) Return, "Undo"), UI.Click("OK"))
+        UI.Run(Sub() Assert.Equal({"Wit 1", "Geen 0", "Geen 0"}, {UI.Field("C3"), UI.Field("A1"), UI.Field("H8")}))
+    End Sub
+
+    <Fact>
     Public Sub UndoListsAtMostTheLastTwentyMoves()
         UI.NewGame(UI.Main.rb_man_to_man)
         UI.Run(Sub() UI.Play("A3", "H3", "A3", "H3", "A5", "H5", "A5", "H5", "A7", "H7", "A7", "H7", "C3", "F3", "C3", "F3", "C5", "F5", "C5", "F5", "C7", "F7"))
