@@ -602,6 +602,7 @@ Module GameState
     Public Sub InitKwadrantKHP(iMatrix As Long, Work As String)
         Kwadrant(iMatrix).AantalGeen = 0
         Kwadrant(iMatrix).AantalWit = 0
+        Kwadrant(iMatrix).AantalZwart = 0
         Kwadrant(iMatrix).AantalXplWit = 0
         Kwadrant(iMatrix).AantalXplZwart = 0
         Kwadrant(iMatrix).Velden = Work

@@ -230,8 +230,9 @@ Module MainMod
                             teller += 1
                             If teller = aantalGevaarlijkVeld Then
                                 MatrixPos(ZetCounter).Waarde += 1
-                                ' UpdateTweedeZet draws black images whatever the square's Kleur
-                                ' is.
+                                ' An empty square becomes black with the stone, as UpdateTweedeZet
+                                ' draws it.
+                                MatrixPos(ZetCounter).Kleur = "Zwart"
                                 UpdateTweedeZet(ZetCounter)
                                 Exit For
                             End If
@@ -372,12 +373,13 @@ KiesSpelFase:
 
             For Each k In Kwadrant
                 ' Counts come from UpdateKwadrant, so it has to run before this method. Only
-                ' sectors with no white stones are collected at first.
+                ' sectors with no white stones are collected at first, each by its index in
+                ' Kwadrant, which the sorts in MrTacticsSteps reorder.
                 If k.AantalWit = 0 Then
                     aantalEvents += 1
                     ReDim Preserve SectorArray(0 To aantalEvents)
 
-                    SectorArray(aantalEvents) = k.SectorNummer
+                    SectorArray(aantalEvents) = Array.IndexOf(Kwadrant, k)
                 End If
             Next
             ' With one or no white-free sector, every sector is appended as well. This gives the
@@ -386,7 +388,7 @@ KiesSpelFase:
                 For Each k In Kwadrant
                     aantalEvents += 1
                     ReDim Preserve SectorArray(0 To aantalEvents)
-                    SectorArray(aantalEvents) = k.SectorNummer
+                    SectorArray(aantalEvents) = Array.IndexOf(Kwadrant, k)
                 Next
 
             End If
@@ -395,19 +397,19 @@ KiesSpelFase:
                 For Each k In Kwadrant
                     aantalEvents += 1
                     ReDim Preserve SectorArray(0 To aantalEvents)
-                    SectorArray(aantalEvents) = k.SectorNummer
+                    SectorArray(aantalEvents) = Array.IndexOf(Kwadrant, k)
                 Next
 
             End If
             If BeginSpelVelden1 = "" Then
-                ' Gives 1 to Length - 1, so with Length 5 the result is 1 to 4 and 0 is never
-                ' drawn. The number is used directly as an index into Kwadrant.
-                iSector1 = Int((SectorArray.Length - 1) * Rnd()) + 1
+                ' Draws one of the collected sectors, each entry with the same chance, and takes its
+                ' index into Kwadrant.
+                iSector1 = SectorArray(Int(SectorArray.Length * Rnd()))
                 BeginSpelVelden1 = Kwadrant(iSector1).Velden
                 Trials = 0
                 Do
                     Trials += 1
-                    iSector2 = Int((SectorArray.Length - 1) * Rnd()) + 1
+                    iSector2 = SectorArray(Int(SectorArray.Length * Rnd()))
                     ' The limit of 12 draws ends the loop even when only one value is possible. In
                     ' that case both sectors can be the same.
                     If Trials > 12 Then
@@ -427,7 +429,7 @@ KiesSpelFase:
                     Do
                         Trials += 1
 
-                        iSector1 = Int((SectorArray.Length - 1) * Rnd()) + 1
+                        iSector1 = SectorArray(Int(SectorArray.Length * Rnd()))
                         BeginSpelVelden1 = Kwadrant(iSector1).Velden
                         If Trials > 12 Then
                             Exit Do
@@ -438,7 +440,7 @@ KiesSpelFase:
                     Do
                         Trials += 1
 
-                        iSector2 = Int((SectorArray.Length - 1) * Rnd()) + 1
+                        iSector2 = SectorArray(Int(SectorArray.Length * Rnd()))
                         BeginSpelVelden2 = Kwadrant(iSector2).Velden
                         If Trials > 12 Then
                             Exit Do
@@ -446,17 +448,18 @@ KiesSpelFase:
                     Loop While BeginSpelVelden2 = Old1 Or BeginSpelVelden2 = Old2
 
                 Else
-                    iSector1 = Int((SectorArray.Length - 1) * Rnd()) + 1
+                    iSector1 = SectorArray(Int(SectorArray.Length * Rnd()))
                     BeginSpelVelden1 = Kwadrant(iSector1).Velden
                     Trials = 0
                     Do
                         Trials += 1
 
-                        iSector2 = Int((SectorArray.Length - 1) * Rnd()) + 1
+                        iSector2 = SectorArray(Int(SectorArray.Length * Rnd()))
                         If Trials > 12 Then
                             Exit Do
                         End If
                     Loop While iSector1 = iSector2
+                    BeginSpelVelden2 = Kwadrant(iSector2).Velden
                 End If
             End If
         Catch ex As Exception

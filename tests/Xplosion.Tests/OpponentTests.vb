@@ -34,4 +34,53 @@ Public Class OpponentTests
                    End Sub)
         Next
     End Sub
+
+    <Fact>
+    Public Sub CheatsExtraStoneOnAnEmptySquareMakesTheSquareBlack()
+        ' With CheatBorder 0 Mister Cheat may cheat on his first move; a black stone he adds then lands on an empty square.
+        For Game = 1 To 40
+            UI.NewGame(UI.Main.rb_mister_cheat)
+            UI.Run(Sub()
+                       CheatBorder = 0
+                       UI.Play("A1")
+                       Assert.Empty(From Veld In MatrixPos Where Veld.Kleur = "Geen" And Veld.Waarde > 0 Select Veld.Veld)
+                   End Sub)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TacticsChoosesItsBeginSectorsAmongThoseWithoutWhite()
+        UI.NewGame(UI.Main.rb_mister_tactics)
+        UI.Run(Sub()
+                   InitKwadrant()
+                   ' White on B3, B6, G3, G7, D1 and D7 leaves one sector (C-E x 2-4) without white.
+                   For Each Square In {"B3", "B6", "G3", "G7", "D1", "D7"}
+                       MatrixPos(MainMod.MatrixPos4KwadrantMember(Square)).Kleur = "Wit"
+                   Next
+                   MainMod.UpdateKwadrant()
+               End Sub)
+        ' Then every sector is a candidate too, and no choice may fail.
+        Assert.Empty(UI.Answering(Sub()
+                                      For Choice = 1 To 30
+                                          BeginSpelVelden1 = ""
+                                          MainMod.ChooseTacticsBeginSectoren()
+                                      Next
+                                  End Sub, Enumerable.Repeat(UI.Click("OK"), 30).ToArray()))
+        UI.Run(Sub()
+                   ' Without G7 three sectors have no white: F-H x 6-8, F-H x 5-7 and C-E x 2-4.
+                   MatrixPos(MainMod.MatrixPos4KwadrantMember("G7")).Kleur = "Geen"
+                   MainMod.UpdateKwadrant()
+                   Dim WithoutWhite = (From Sector In Kwadrant Where Sector.AantalWit = 0 Select Sector.Velden).ToList()
+                   For Choice = 1 To 20
+                       ' A first choice, then a new one away from a sector where White is.
+                       For Each Earlier In {"", Kwadrant(0).Velden}
+                           BeginSpelVelden1 = Earlier
+                           BeginSpelVelden2 = Earlier
+                           MainMod.ChooseTacticsBeginSectoren()
+                           Assert.Contains(BeginSpelVelden1, WithoutWhite)
+                           Assert.Contains(BeginSpelVelden2, WithoutWhite)
+                       Next
+                   Next
+               End Sub)
+    End Sub
 End Class
