@@ -204,6 +204,8 @@ Module MainMod
                             teller += 1
                             If teller = aantalGevaarlijkVeld Then
                                 MatrixPos(ZetCounter).Waarde -= 1
+                                ' A corner left with no stone is empty again, as VerminderWit draws it.
+                                If MatrixPos(ZetCounter).Waarde = 0 Then MatrixPos(ZetCounter).Kleur = "Geen"
                                 VerminderWit(ZetCounter)
                                 Exit For
                             End If

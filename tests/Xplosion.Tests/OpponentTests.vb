@@ -36,14 +36,15 @@ Public Class OpponentTests
     End Sub
 
     <Fact>
-    Public Sub CheatsExtraStoneOnAnEmptySquareMakesTheSquareBlack()
-        ' With CheatBorder 0 Mister Cheat may cheat on his first move; a black stone he adds then lands on an empty square.
+    Public Sub CheatsStonesLeaveEachSquareMarkedAsItsStonesShow()
+        ' With CheatBorder 0 Mister Cheat may cheat on his first move: he takes a stone from the
+        ' corner A1, or adds a black stone, which lands on an empty square.
         For Game = 1 To 40
             UI.NewGame(UI.Main.rb_mister_cheat)
             UI.Run(Sub()
                        CheatBorder = 0
                        UI.Play("A1")
-                       Assert.Empty(From Veld In MatrixPos Where Veld.Kleur = "Geen" And Veld.Waarde > 0 Select Veld.Veld)
+                       Assert.Empty(From Veld In MatrixPos Where (Veld.Kleur = "Geen") <> (Veld.Waarde = 0) Select Veld.Veld)
                    End Sub)
         Next
     End Sub
