@@ -1,4 +1,0 @@
-Partial Class Xplosion
-    Inherits System.Windows.Forms.Form
-
-End Class
