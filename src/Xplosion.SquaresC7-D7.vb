@@ -110,17 +110,17 @@ Partial Public Class Xplosion
 		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
 	End Sub
 
-	Private Sub vD1_MouseEnter(sender As Object, e As EventArgs) Handles TileD1.MouseEnter
+	Private Sub vD1_MouseEnter(sender As Object, e As EventArgs) Handles PictureD1.MouseEnter
 		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
 	End Sub
 
-	Private Sub vD1_Mouseleave(sender As Object, e As EventArgs) Handles TileD1.MouseLeave
+	Private Sub vD1_Mouseleave(sender As Object, e As EventArgs) Handles PictureD1.MouseLeave
 		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Same guard and branches as the other squares. Keep them in step.
 	''' </summary>
-	Private Sub vD1_MouseDown(sender As Object, e As MouseEventArgs) Handles TileD1.MouseDown
+	Private Sub vD1_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureD1.MouseDown
 		If (GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart") Or GameState.MoveInProgress Then Exit Sub
 		If e.Button = System.Windows.Forms.MouseButtons.Left Then
 			If GameState.ZetMetMuisToegestaan Then
@@ -148,21 +148,21 @@ Partial Public Class Xplosion
 			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
-	Private Sub vD1_MouseHover(sender As Object, e As EventArgs) Handles TileD1.MouseHover
+	Private Sub vD1_MouseHover(sender As Object, e As EventArgs) Handles PictureD1.MouseHover
 		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
 	End Sub
 
-	Private Sub vD2_MouseEnter(sender As Object, e As EventArgs) Handles TileD2.MouseEnter
+	Private Sub vD2_MouseEnter(sender As Object, e As EventArgs) Handles PictureD2.MouseEnter
 		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
 	End Sub
 
-	Private Sub vD2_Mouseleave(sender As Object, e As EventArgs) Handles TileD2.MouseLeave
+	Private Sub vD2_Mouseleave(sender As Object, e As EventArgs) Handles PictureD2.MouseLeave
 		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Mirrors the other square handlers. A change in one must be copied to each.
 	''' </summary>
-	Private Sub vD2_MouseDown(sender As Object, e As MouseEventArgs) Handles TileD2.MouseDown
+	Private Sub vD2_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureD2.MouseDown
 		If (GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart") Or GameState.MoveInProgress Then Exit Sub
 		If e.Button = System.Windows.Forms.MouseButtons.Left Then
 			If GameState.ZetMetMuisToegestaan Then
@@ -187,21 +187,21 @@ Partial Public Class Xplosion
 			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
-	Private Sub vD2_MouseHover(sender As Object, e As EventArgs) Handles TileD2.MouseHover
+	Private Sub vD2_MouseHover(sender As Object, e As EventArgs) Handles PictureD2.MouseHover
 		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
 	End Sub
 
-	Private Sub vD3_MouseEnter(sender As Object, e As EventArgs) Handles TileD3.MouseEnter
+	Private Sub vD3_MouseEnter(sender As Object, e As EventArgs) Handles PictureD3.MouseEnter
 		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
 	End Sub
 
-	Private Sub vD3_Mouseleave(sender As Object, e As EventArgs) Handles TileD3.MouseLeave
+	Private Sub vD3_Mouseleave(sender As Object, e As EventArgs) Handles PictureD3.MouseLeave
 		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Same body as the other squares. The only difference is the control in Handles.
 	''' </summary>
-	Private Sub vD3_MouseDown(sender As Object, e As MouseEventArgs) Handles TileD3.MouseDown
+	Private Sub vD3_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureD3.MouseDown
 		If (GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart") Or GameState.MoveInProgress Then Exit Sub
 		If e.Button = System.Windows.Forms.MouseButtons.Left Then
 			If GameState.ZetMetMuisToegestaan Then
@@ -226,21 +226,21 @@ Partial Public Class Xplosion
 			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
-	Private Sub vD3_MouseHover(sender As Object, e As EventArgs) Handles TileD3.MouseHover
+	Private Sub vD3_MouseHover(sender As Object, e As EventArgs) Handles PictureD3.MouseHover
 		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
 	End Sub
 
-	Private Sub vD4_MouseEnter(sender As Object, e As EventArgs) Handles TileD4.MouseEnter
+	Private Sub vD4_MouseEnter(sender As Object, e As EventArgs) Handles PictureD4.MouseEnter
 		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
 	End Sub
 
-	Private Sub vD4_Mouseleave(sender As Object, e As EventArgs) Handles TileD4.MouseLeave
+	Private Sub vD4_Mouseleave(sender As Object, e As EventArgs) Handles PictureD4.MouseLeave
 		HideFocusFrame()
 	End Sub
 	''' <summary>
 	''' Same body as the other squares. The only difference is the control in Handles.
 	''' </summary>
-	Private Sub vD4_MouseDown(sender As Object, e As MouseEventArgs) Handles TileD4.MouseDown
+	Private Sub vD4_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureD4.MouseDown
 		If (GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart") Or GameState.MoveInProgress Then Exit Sub
 		If e.Button = System.Windows.Forms.MouseButtons.Left Then
 			If GameState.ZetMetMuisToegestaan Then
@@ -265,7 +265,7 @@ Partial Public Class Xplosion
 			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
-	Private Sub vD4_MouseHover(sender As Object, e As EventArgs) Handles TileD4.MouseHover
+	Private Sub vD4_MouseHover(sender As Object, e As EventArgs) Handles PictureD4.MouseHover
 		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
 	End Sub
 

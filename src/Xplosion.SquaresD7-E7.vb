@@ -90,7 +90,7 @@ Partial Public Class Xplosion
     ''' Entering a square always evaluates it through SetDropToegestaanJN, whatever the frame's
     ''' state, unlike hover.
     ''' </summary>
-    Private Sub vD8_MouseEnter(sender As Object, e As EventArgs) Handles TileD8.MouseEnter
+    Private Sub vD8_MouseEnter(sender As Object, e As EventArgs) Handles PictureD8.MouseEnter
         Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
         SetDropToegestaanJN(pictureBox)
     End Sub
@@ -99,7 +99,7 @@ Partial Public Class Xplosion
     ''' Leaving any square hides the shared frame, which also lets hover act again on the next
     ''' square.
     ''' </summary>
-    Private Sub vD8_Mouseleave(sender As Object, e As EventArgs) Handles TileD8.MouseLeave
+    Private Sub vD8_Mouseleave(sender As Object, e As EventArgs) Handles PictureD8.MouseLeave
         HideFocusFrame()
     End Sub
 
@@ -107,7 +107,7 @@ Partial Public Class Xplosion
     ''' Same rules as the pictureD7 handler: the combined guard, set Target_Move before
     ''' PerformClick, and own or empty squares pass the check.
     ''' </summary>
-    Private Sub vD8_MouseDown(sender As Object, e As MouseEventArgs) Handles TileD8.MouseDown
+    Private Sub vD8_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureD8.MouseDown
 
         ' Parsed as (not Human And Zwart) Or MoveInProgress. Zwart gets no mouse input against a
         ' non-human opponent.
@@ -162,26 +162,26 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Acts only while the shared frame is hidden.
     ''' </summary>
-    Private Sub vD8_MouseHover(sender As Object, e As EventArgs) Handles TileD8.MouseHover
+    Private Sub vD8_MouseHover(sender As Object, e As EventArgs) Handles PictureD8.MouseHover
         'verberg focuskader niet als er met de muis geklikt wordt
         If focuskader.Visible = False Then
             Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
             SetDropToegestaanJN(pictureBox)
         End If
     End Sub
-    Private Sub vE1_MouseEnter(sender As Object, e As EventArgs) Handles CellE1.MouseEnter
+    Private Sub vE1_MouseEnter(sender As Object, e As EventArgs) Handles PictureE1.MouseEnter
         Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
         SetDropToegestaanJN(pictureBox)
     End Sub
 
-    Private Sub vE1_Mouseleave(sender As Object, e As EventArgs) Handles CellE1.MouseLeave
+    Private Sub vE1_Mouseleave(sender As Object, e As EventArgs) Handles PictureE1.MouseLeave
         HideFocusFrame()
     End Sub
 
     ''' <summary>
     ''' Same guard and branches as the other squares' MouseDown handlers.
     ''' </summary>
-    Private Sub vE1_MouseDown(sender As Object, e As MouseEventArgs) Handles CellE1.MouseDown
+    Private Sub vE1_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureE1.MouseDown
         ' Parsed as (not Human And Zwart) Or MoveInProgress.
         If Not GameState.Opponent = "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then
             Exit Sub
@@ -228,26 +228,26 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vE1_MouseHover(sender As Object, e As EventArgs) Handles CellE1.MouseHover
+    Private Sub vE1_MouseHover(sender As Object, e As EventArgs) Handles PictureE1.MouseHover
         'verberg focuskader niet als er met de muis geklikt wordt
         If focuskader.Visible = False Then
             Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
             SetDropToegestaanJN(pictureBox)
         End If
     End Sub
-    Private Sub vE2_MouseEnter(sender As Object, e As EventArgs) Handles CellE2.MouseEnter
+    Private Sub vE2_MouseEnter(sender As Object, e As EventArgs) Handles PictureE2.MouseEnter
         Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
         SetDropToegestaanJN(pictureBox)
     End Sub
 
-    Private Sub vE2_Mouseleave(sender As Object, e As EventArgs) Handles CellE2.MouseLeave
+    Private Sub vE2_Mouseleave(sender As Object, e As EventArgs) Handles PictureE2.MouseLeave
         HideFocusFrame()
     End Sub
 
     ''' <summary>
     ''' Same guard and branches as the other squares' MouseDown handlers.
     ''' </summary>
-    Private Sub vE2_MouseDown(sender As Object, e As MouseEventArgs) Handles CellE2.MouseDown
+    Private Sub vE2_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureE2.MouseDown
         If Not GameState.Opponent = "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then
             Exit Sub
         End If
@@ -294,7 +294,7 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vE2_MouseHover(sender As Object, e As EventArgs) Handles CellE2.MouseHover
+    Private Sub vE2_MouseHover(sender As Object, e As EventArgs) Handles PictureE2.MouseHover
         'verberg focuskader niet als er met de muis geklikt wordt
         If focuskader.Visible = False Then
             Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
@@ -302,87 +302,19 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vE3_MouseEnter(sender As Object, e As EventArgs) Handles CellE3.MouseEnter
+    Private Sub vE3_MouseEnter(sender As Object, e As EventArgs) Handles PictureE3.MouseEnter
         Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
         SetDropToegestaanJN(pictureBox)
     End Sub
 
-    Private Sub vE3_Mouseleave(sender As Object, e As EventArgs) Handles CellE3.MouseLeave
+    Private Sub vE3_Mouseleave(sender As Object, e As EventArgs) Handles PictureE3.MouseLeave
         HideFocusFrame()
     End Sub
 
     ''' <summary>
     ''' Same guard and branches as the other squares' MouseDown handlers.
     ''' </summary>
-    Private Sub vE3_MouseDown(sender As Object, e As MouseEventArgs) Handles CellE3.MouseDown
-
-        If Not GameState.Opponent = "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then
-            Exit Sub
-        End If
-
-        If e.Button = Windows.Forms.MouseButtons.Left Then
-            'move bij linkermuisknop:  target field wordt field
-            '                          2-clicks moven: de eerste klik selecteert target, dan beweegt en reset target
-
-            If GameState.ZetMetMuisToegestaan Then
-                Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
-                ' Set before PerformClick so its Click handlers see this square.
-                GameState.Target_Move = pictureBox.Tag
-                btn_make_move.PerformClick()
-                focuskader.Visible = False
-                GameState.ZetMetMuisToegestaan = False
-            Else
-                Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
-                GameState.Target_Move = pictureBox.Tag
-                Dim vanpos As Long = MainMod.MatrixPos4KwadrantMember(GameState.Target_Move)
-
-                ' Empty or own squares pass; the other colour's squares are reported.
-                If GameState.MatrixPos(vanpos).Kleur = "Geen" Or GameState.MatrixPos(vanpos).Kleur = GameState.CurrentPlayer Then
-                Else
-                    MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
-                End If
-            End If
-
-        ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-
-            Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
-            Dim pos As Long = MainMod.MatrixPos4KwadrantMember(pictureBox.Tag)
-            Dim kleur As String = ""
-            Select Case GameState.MatrixPos(pos).Kleur
-                Case "Wit"
-                    kleur = "White"
-                Case "Zwart"
-                    kleur = "Black"
-                Case "Geen"
-                    kleur = "None"
-            End Select
-            Dim msg As String = "Field : " & GameState.MatrixPos(pos).Veld & vbLf & "Owner : " & kleur & vbLf & "Current Value : " & GameState.MatrixPos(pos).Waarde & vbLf & "Maximum Value : " & GameState.MatrixPos(pos).Max
-            MsgBox(msg, MsgBoxStyle.Information, "Field Properties:")
-
-        End If
-    End Sub
-
-    Private Sub vE3_MouseHover(sender As Object, e As EventArgs) Handles CellE3.MouseHover
-        'verberg focuskader niet als er met de muis geklikt wordt
-        If focuskader.Visible = False Then
-            Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
-            SetDropToegestaanJN(pictureBox)
-        End If
-    End Sub
-
-    Private Sub vE4_MouseEnter(sender As Object, e As EventArgs) Handles CellE4.MouseEnter
-        Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
-        SetDropToegestaanJN(pictureBox)
-    End Sub
-
-    Private Sub vE4_Mouseleave(sender As Object, e As EventArgs) Handles CellE4.MouseLeave
-        HideFocusFrame()
-    End Sub
-
-    ''' <summary>
-    ''' Same guard and branches as the other squares' MouseDown handlers.
-    ''' </summary>
-    Private Sub vE4_MouseDown(sender As Object, e As MouseEventArgs) Handles CellE4.MouseDown
+    Private Sub vE3_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureE3.MouseDown
 
         If Not GameState.Opponent = "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then
             Exit Sub
@@ -430,26 +362,27 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vE4_MouseHover(sender As Object, e As EventArgs) Handles CellE4.MouseHover
+    Private Sub vE3_MouseHover(sender As Object, e As EventArgs) Handles PictureE3.MouseHover
         'verberg focuskader niet als er met de muis geklikt wordt
         If focuskader.Visible = False Then
             Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
             SetDropToegestaanJN(pictureBox)
         End If
     End Sub
-    Private Sub vE5_MouseEnter(sender As Object, e As EventArgs) Handles CellE5.MouseEnter
+
+    Private Sub vE4_MouseEnter(sender As Object, e As EventArgs) Handles PictureE4.MouseEnter
         Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
         SetDropToegestaanJN(pictureBox)
     End Sub
 
-    Private Sub vE5_Mouseleave(sender As Object, e As EventArgs) Handles CellE5.MouseLeave
+    Private Sub vE4_Mouseleave(sender As Object, e As EventArgs) Handles PictureE4.MouseLeave
         HideFocusFrame()
     End Sub
 
     ''' <summary>
     ''' Same guard and branches as the other squares' MouseDown handlers.
     ''' </summary>
-    Private Sub vE5_MouseDown(sender As Object, e As MouseEventArgs) Handles CellE5.MouseDown
+    Private Sub vE4_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureE4.MouseDown
 
         If Not GameState.Opponent = "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then
             Exit Sub
@@ -497,26 +430,26 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vE5_MouseHover(sender As Object, e As EventArgs) Handles CellE5.MouseHover
+    Private Sub vE4_MouseHover(sender As Object, e As EventArgs) Handles PictureE4.MouseHover
         'verberg focuskader niet als er met de muis geklikt wordt
         If focuskader.Visible = False Then
             Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
             SetDropToegestaanJN(pictureBox)
         End If
     End Sub
-    Private Sub vE6_MouseEnter(sender As Object, e As EventArgs) Handles CellE6.MouseEnter
+    Private Sub vE5_MouseEnter(sender As Object, e As EventArgs) Handles PictureE5.MouseEnter
         Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
         SetDropToegestaanJN(pictureBox)
     End Sub
 
-    Private Sub vE6_Mouseleave(sender As Object, e As EventArgs) Handles CellE6.MouseLeave
+    Private Sub vE5_Mouseleave(sender As Object, e As EventArgs) Handles PictureE5.MouseLeave
         HideFocusFrame()
     End Sub
 
     ''' <summary>
     ''' Same guard and branches as the other squares' MouseDown handlers.
     ''' </summary>
-    Private Sub vE6_MouseDown(sender As Object, e As MouseEventArgs) Handles CellE6.MouseDown
+    Private Sub vE5_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureE5.MouseDown
 
         If Not GameState.Opponent = "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then
             Exit Sub
@@ -564,7 +497,74 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vE6_MouseHover(sender As Object, e As EventArgs) Handles CellE6.MouseHover
+    Private Sub vE5_MouseHover(sender As Object, e As EventArgs) Handles PictureE5.MouseHover
+        'verberg focuskader niet als er met de muis geklikt wordt
+        If focuskader.Visible = False Then
+            Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
+            SetDropToegestaanJN(pictureBox)
+        End If
+    End Sub
+    Private Sub vE6_MouseEnter(sender As Object, e As EventArgs) Handles PictureE6.MouseEnter
+        Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
+        SetDropToegestaanJN(pictureBox)
+    End Sub
+
+    Private Sub vE6_Mouseleave(sender As Object, e As EventArgs) Handles PictureE6.MouseLeave
+        HideFocusFrame()
+    End Sub
+
+    ''' <summary>
+    ''' Same guard and branches as the other squares' MouseDown handlers.
+    ''' </summary>
+    Private Sub vE6_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureE6.MouseDown
+
+        If Not GameState.Opponent = "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then
+            Exit Sub
+        End If
+
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            'move bij linkermuisknop:  target field wordt field
+            '                          2-clicks moven: de eerste klik selecteert target, dan beweegt en reset target
+
+            If GameState.ZetMetMuisToegestaan Then
+                Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
+                ' Set before PerformClick so its Click handlers see this square.
+                GameState.Target_Move = pictureBox.Tag
+                btn_make_move.PerformClick()
+                focuskader.Visible = False
+                GameState.ZetMetMuisToegestaan = False
+            Else
+                Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
+                GameState.Target_Move = pictureBox.Tag
+                Dim vanpos As Long = MainMod.MatrixPos4KwadrantMember(GameState.Target_Move)
+
+                ' Empty or own squares pass; the other colour's squares are reported.
+                If GameState.MatrixPos(vanpos).Kleur = "Geen" Or GameState.MatrixPos(vanpos).Kleur = GameState.CurrentPlayer Then
+                Else
+                    MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
+                End If
+            End If
+
+        ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
+
+            Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
+            Dim pos As Long = MainMod.MatrixPos4KwadrantMember(pictureBox.Tag)
+            Dim kleur As String = ""
+            Select Case GameState.MatrixPos(pos).Kleur
+                Case "Wit"
+                    kleur = "White"
+                Case "Zwart"
+                    kleur = "Black"
+                Case "Geen"
+                    kleur = "None"
+            End Select
+            Dim msg As String = "Field : " & GameState.MatrixPos(pos).Veld & vbLf & "Owner : " & kleur & vbLf & "Current Value : " & GameState.MatrixPos(pos).Waarde & vbLf & "Maximum Value : " & GameState.MatrixPos(pos).Max
+            MsgBox(msg, MsgBoxStyle.Information, "Field Properties:")
+
+        End If
+    End Sub
+
+    Private Sub vE6_MouseHover(sender As Object, e As EventArgs) Handles PictureE6.MouseHover
         'verberg focuskader niet als er met de muis geklikt wordt
         If focuskader.Visible = False Then
             Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
@@ -574,7 +574,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Entering always evaluates the square, whatever the frame's state.
     ''' </summary>
-    Private Sub vE7_MouseEnter(sender As Object, e As EventArgs) Handles CellE7.MouseEnter
+    Private Sub vE7_MouseEnter(sender As Object, e As EventArgs) Handles PictureE7.MouseEnter
         Dim pictureBox As PictureBox = DirectCast(sender, PictureBox)
         SetDropToegestaanJN(pictureBox)
     End Sub
@@ -582,7 +582,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Hides the shared frame, so hover handlers on other squares act again.
     ''' </summary>
-    Private Sub vE7_Mouseleave(sender As Object, e As EventArgs) Handles CellE7.MouseLeave
+    Private Sub vE7_Mouseleave(sender As Object, e As EventArgs) Handles PictureE7.MouseLeave
         HideFocusFrame()
     End Sub
 

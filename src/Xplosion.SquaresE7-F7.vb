@@ -2,7 +2,7 @@ Partial Public Class Xplosion
     Inherits System.Windows.Forms.Form
 
     'Vakje E7 Pressed
-    Private Sub vE7_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CellE7.MouseDown
+    Private Sub vE7_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureE7.MouseDown
 
         ' VB gives And priority over Or, so this reads (opponent is not "Human" And Black to move)
         ' Or a move is in progress, and both sides of Or are always evaluated. During the
@@ -63,7 +63,7 @@ Partial Public Class Xplosion
 
     End Sub
     'Vakje E7 MouseHover
-    Private Sub vE7_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles CellE7.MouseHover
+    Private Sub vE7_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles PictureE7.MouseHover
         ' A hidden frame is the cue to re-check. While it shows, repeated hover events skip
         ' SetDropToegestaanJN.
         If focuskader.Visible = False Then
@@ -73,18 +73,18 @@ Partial Public Class Xplosion
     End Sub
 
     'Vakje E8 MouseEnter
-    Private Sub vE8_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CellE8.MouseEnter
+    Private Sub vE8_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureE8.MouseEnter
         ' Every entry re-evaluates the square, whatever the frame's state.
         Dim pic As PictureBox = CType(sender, PictureBox)
         SetDropToegestaanJN(pic)
     End Sub
     'Vakje E8 Mouseleave
-    Private Sub vE8_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CellE8.MouseLeave
+    Private Sub vE8_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureE8.MouseLeave
         ' Hiding the frame here makes the next hover on a square run SetDropToegestaanJN again.
         HideFocusFrame()
     End Sub
     'Vakje E8 Pressed
-    Private Sub vE8_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CellE8.MouseDown
+    Private Sub vE8_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureE8.MouseDown
         ' Same guard as for E7: And binds tighter than Or, so the computer's turn or a running
         ' move blocks every button.
         If GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then Return
@@ -124,7 +124,7 @@ Partial Public Class Xplosion
         End If
     End Sub
     'vakje E8 MouseHover
-    Private Sub vE8_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles CellE8.MouseHover
+    Private Sub vE8_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles PictureE8.MouseHover
         ' Re-checks only while the frame is hidden.
         If focuskader.Visible = False Then
             Dim pic As PictureBox = CType(sender, PictureBox)
@@ -135,18 +135,18 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Entering F1 re-evaluates whether a move may be dropped there.
     ''' </summary>
-    Private Sub vF1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CellF1.MouseEnter
+    Private Sub vF1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF1.MouseEnter
         Dim pic As PictureBox = CType(sender, PictureBox)
         SetDropToegestaanJN(pic)
     End Sub
 
-    Private Sub vF1_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CellF1.MouseLeave
+    Private Sub vF1_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF1.MouseLeave
         ' Lets the next hover re-run the check.
         HideFocusFrame()
     End Sub
 
     'Vakje F1 Pressed
-    Private Sub vF1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CellF1.MouseDown
+    Private Sub vF1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureF1.MouseDown
         ' Same And/Or guard as E7: the computer's turn or a running move blocks all buttons.
         If GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then Return
         If e.Button = MouseButtons.Left Then
@@ -185,7 +185,7 @@ Partial Public Class Xplosion
     End Sub
 
     'Vakje F1 MouseHover
-    Private Sub vF1_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles CellF1.MouseHover
+    Private Sub vF1_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles PictureF1.MouseHover
         ' Re-checks only while the frame is hidden.
         If focuskader.Visible = False Then
             Dim pic As PictureBox = CType(sender, PictureBox)
@@ -196,17 +196,17 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Entering F2 re-evaluates the square.
     ''' </summary>
-    Private Sub vF2_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF2.MouseEnter
+    Private Sub vF2_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF2.MouseEnter
         Dim pic As PictureBox = CType(sender, PictureBox)
         SetDropToegestaanJN(pic)
     End Sub
 
-    Private Sub vF2_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF2.MouseLeave
+    Private Sub vF2_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF2.MouseLeave
         HideFocusFrame()
     End Sub
 
     'Vakje F2 Pressed
-    Private Sub vF2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TileF2.MouseDown
+    Private Sub vF2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureF2.MouseDown
         ' Same And/Or guard as E7.
         If GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then Return
         If e.Button = MouseButtons.Left Then
@@ -244,7 +244,7 @@ Partial Public Class Xplosion
     End Sub
 
     'Vakje F2 MouseHover
-    Private Sub vF2_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles TileF2.MouseHover
+    Private Sub vF2_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles PictureF2.MouseHover
         ' Re-checks only while the frame is hidden.
         If focuskader.Visible = False Then
             Dim pic As PictureBox = CType(sender, PictureBox)
@@ -255,17 +255,17 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Entering F3 re-evaluates the square.
     ''' </summary>
-    Private Sub vF3_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF3.MouseEnter
+    Private Sub vF3_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF3.MouseEnter
         Dim pic As PictureBox = CType(sender, PictureBox)
         SetDropToegestaanJN(pic)
     End Sub
 
-    Private Sub vF3_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF3.MouseLeave
+    Private Sub vF3_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF3.MouseLeave
         HideFocusFrame()
     End Sub
 
     'Vakje F3 Pressed
-    Private Sub vF3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TileF3.MouseDown
+    Private Sub vF3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureF3.MouseDown
         ' Same And/Or guard as E7.
         If GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then Return
         If e.Button = MouseButtons.Left Then
@@ -301,7 +301,7 @@ Partial Public Class Xplosion
         End If
     End Sub
     'Vakje F3 MouseHover
-    Private Sub vF3_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles TileF3.MouseHover
+    Private Sub vF3_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles PictureF3.MouseHover
         ' Re-checks only while the frame is hidden.
         If focuskader.Visible = False Then
             Dim pic As PictureBox = CType(sender, PictureBox)
@@ -312,17 +312,17 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Entering F4 re-evaluates the square.
     ''' </summary>
-    Private Sub vF4_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF4.MouseEnter
+    Private Sub vF4_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF4.MouseEnter
         Dim pic As PictureBox = CType(sender, PictureBox)
         SetDropToegestaanJN(pic)
     End Sub
 
-    Private Sub vF4_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF4.MouseLeave
+    Private Sub vF4_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF4.MouseLeave
         HideFocusFrame()
     End Sub
 
     'Vakje F4 Pressed
-    Private Sub vF4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TileF4.MouseDown
+    Private Sub vF4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureF4.MouseDown
         ' Same And/Or guard as E7.
         If GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then Return
         If e.Button = MouseButtons.Left Then
@@ -358,7 +358,7 @@ Partial Public Class Xplosion
         End If
     End Sub
     'Vakje F4 MouseHover
-    Private Sub vF4_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles TileF4.MouseHover
+    Private Sub vF4_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles PictureF4.MouseHover
         ' Re-checks only while the frame is hidden.
         If focuskader.Visible = False Then
             Dim pic As PictureBox = CType(sender, PictureBox)
@@ -369,17 +369,17 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Entering F5 re-evaluates the square.
     ''' </summary>
-    Private Sub vF5_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF5.MouseEnter
+    Private Sub vF5_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF5.MouseEnter
         Dim pic As PictureBox = CType(sender, PictureBox)
         SetDropToegestaanJN(pic)
     End Sub
 
-    Private Sub vF5_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF5.MouseLeave
+    Private Sub vF5_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF5.MouseLeave
         HideFocusFrame()
     End Sub
 
     'Vakje F5 Pressed
-    Private Sub vF5_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TileF5.MouseDown
+    Private Sub vF5_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureF5.MouseDown
         ' Same And/Or guard as E7.
         If GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then Return
         If e.Button = MouseButtons.Left Then
@@ -415,7 +415,7 @@ Partial Public Class Xplosion
         End If
     End Sub
     'Vakje F5 MouseHover
-    Private Sub vF5_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles TileF5.MouseHover
+    Private Sub vF5_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles PictureF5.MouseHover
         ' Re-checks only while the frame is hidden.
         If focuskader.Visible = False Then
             Dim pic As PictureBox = CType(sender, PictureBox)
@@ -426,17 +426,17 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Entering F6 re-evaluates the square.
     ''' </summary>
-    Private Sub vF6_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF6.MouseEnter
+    Private Sub vF6_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF6.MouseEnter
         Dim pic As PictureBox = CType(sender, PictureBox)
         SetDropToegestaanJN(pic)
     End Sub
 
-    Private Sub vF6_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF6.MouseLeave
+    Private Sub vF6_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF6.MouseLeave
         HideFocusFrame()
     End Sub
 
     'Vakje F6 Pressed
-    Private Sub vF6_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TileF6.MouseDown
+    Private Sub vF6_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureF6.MouseDown
         ' Same And/Or guard as E7.
         If GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress Then Return
         If e.Button = MouseButtons.Left Then
@@ -472,7 +472,7 @@ Partial Public Class Xplosion
         End If
     End Sub
     'Vakje F6 MouseHover
-    Private Sub vF6_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles TileF6.MouseHover
+    Private Sub vF6_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles PictureF6.MouseHover
         ' Re-checks only while the frame is hidden.
         If focuskader.Visible = False Then
             Dim pic As PictureBox = CType(sender, PictureBox)
@@ -483,12 +483,12 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Entering F7 re-evaluates the square.
     ''' </summary>
-    Private Sub vF7_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF7.MouseEnter
+    Private Sub vF7_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF7.MouseEnter
         Dim pic As PictureBox = CType(sender, PictureBox)
         SetDropToegestaanJN(pic)
     End Sub
 
-    Private Sub vF7_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileF7.MouseLeave
+    Private Sub vF7_Mouseleave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureF7.MouseLeave
         ' Lets the next hover re-run the check.
         HideFocusFrame()
     End Sub

@@ -11,7 +11,7 @@ Partial Public Class Xplosion
     ''' Left click makes a move when allowed, otherwise it may warn. Right click shows the square's
     ''' properties. Other buttons do nothing.
     ''' </summary>
-    Private Sub vF7_MouseDown(sender As Object, e As MouseEventArgs) Handles TileF7.MouseDown
+    Private Sub vF7_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureF7.MouseDown
         ' When Opponent is anything other than "Human", every click is ignored while "Zwart" is to
         ' move. The test compares plain strings, so their spelling must match the values GameState
         ' stores exactly.
@@ -82,7 +82,7 @@ Partial Public Class Xplosion
     ''' A hover that follows MouseEnter does nothing while the frame is still shown. This avoids
     ''' repeating the check for a pointer resting on one square.
     ''' </summary>
-    Private Sub vF7_MouseHover(sender As Object, e As EventArgs) Handles TileF7.MouseHover
+    Private Sub vF7_MouseHover(sender As Object, e As EventArgs) Handles PictureF7.MouseHover
         ' focuskader.Visible serves as a "already checked" marker. Hovering runs the drop check
         ' again only after the frame has been hidden, which MouseLeave and a completed mouse move
         ' both do.
@@ -99,7 +99,7 @@ Partial Public Class Xplosion
     ''' Entering a square checks it at once. The hover handler repeats the check only if the frame
     ''' has been hidden by then.
     ''' </summary>
-    Private Sub vF8_MouseEnter(sender As Object, e As EventArgs) Handles CellF8.MouseEnter
+    Private Sub vF8_MouseEnter(sender As Object, e As EventArgs) Handles PictureF8.MouseEnter
         Dim vak As PictureBox = sender
         SetDropToegestaanJN(vak)
     End Sub
@@ -107,14 +107,14 @@ Partial Public Class Xplosion
     ''' Hiding the frame on leave means the next square's hover is not skipped because the previous
     ''' square's frame is still visible.
     ''' </summary>
-    Private Sub vF8_Mouseleave(sender As Object, e As EventArgs) Handles CellF8.MouseLeave
+    Private Sub vF8_Mouseleave(sender As Object, e As EventArgs) Handles PictureF8.MouseLeave
         HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vF8: opponent and turn gate, move-in-progress gate,
     ''' then the left or right button action.
     ''' </summary>
-    Private Sub vF8_MouseDown(sender As Object, e As MouseEventArgs) Handles CellF8.MouseDown
+    Private Sub vF8_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureF8.MouseDown
         If GameState.Opponent = "Human" Or Not GameState.CurrentPlayer = "Zwart" Then
             If Not GameState.MoveInProgress Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -153,7 +153,7 @@ Partial Public Class Xplosion
             End If
         End If
     End Sub
-    Private Sub vF8_MouseHover(sender As Object, e As EventArgs) Handles CellF8.MouseHover
+    Private Sub vF8_MouseHover(sender As Object, e As EventArgs) Handles PictureF8.MouseHover
         If Not focuskader.Visible Then
             Dim vak As PictureBox = sender
             SetDropToegestaanJN(vak)
@@ -167,20 +167,20 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Checks vG1 as soon as the pointer enters it.
     ''' </summary>
-    Private Sub vG1_MouseEnter(sender As Object, e As EventArgs) Handles TileG1.MouseEnter
+    Private Sub vG1_MouseEnter(sender As Object, e As EventArgs) Handles PictureG1.MouseEnter
         Dim vak As PictureBox = sender
         SetDropToegestaanJN(vak)
     End Sub
     ''' <summary>
     ''' Hiding the frame here lets a later hover check a square again.
     ''' </summary>
-    Private Sub vG1_Mouseleave(sender As Object, e As EventArgs) Handles TileG1.MouseLeave
+    Private Sub vG1_Mouseleave(sender As Object, e As EventArgs) Handles PictureG1.MouseLeave
         HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vG1.
     ''' </summary>
-    Private Sub vG1_MouseDown(sender As Object, e As MouseEventArgs) Handles TileG1.MouseDown
+    Private Sub vG1_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureG1.MouseDown
         If GameState.Opponent = "Human" Or Not GameState.CurrentPlayer = "Zwart" Then
             If Not GameState.MoveInProgress Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -222,7 +222,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Re-checks vG1 only when the frame is hidden.
     ''' </summary>
-    Private Sub vG1_MouseHover(sender As Object, e As EventArgs) Handles TileG1.MouseHover
+    Private Sub vG1_MouseHover(sender As Object, e As EventArgs) Handles PictureG1.MouseHover
         If Not focuskader.Visible Then
             Dim vak As PictureBox = sender
             SetDropToegestaanJN(vak)
@@ -235,19 +235,19 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Checks vG2 as soon as the pointer enters it.
     ''' </summary>
-    Private Sub vG2_MouseEnter(sender As Object, e As EventArgs) Handles TileG2.MouseEnter
+    Private Sub vG2_MouseEnter(sender As Object, e As EventArgs) Handles PictureG2.MouseEnter
         Dim vak As PictureBox = sender
         SetDropToegestaanJN(vak)
     End Sub
 
-    Private Sub vG2_Mouseleave(sender As Object, e As EventArgs) Handles TileG2.MouseLeave
+    Private Sub vG2_Mouseleave(sender As Object, e As EventArgs) Handles PictureG2.MouseLeave
         HideFocusFrame()
     End Sub
 
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vG2.
     ''' </summary>
-    Private Sub vG2_MouseDown(sender As Object, e As MouseEventArgs) Handles TileG2.MouseDown
+    Private Sub vG2_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureG2.MouseDown
         If GameState.Opponent = "Human" Or Not GameState.CurrentPlayer = "Zwart" Then
             If Not GameState.MoveInProgress Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -290,7 +290,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Re-checks vG2 only when the frame is hidden.
     ''' </summary>
-    Private Sub vG2_MouseHover(sender As Object, e As EventArgs) Handles TileG2.MouseHover
+    Private Sub vG2_MouseHover(sender As Object, e As EventArgs) Handles PictureG2.MouseHover
         If Not focuskader.Visible Then
 
             Dim vak As PictureBox = sender
@@ -304,18 +304,18 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Checks vG3 as soon as the pointer enters it.
     ''' </summary>
-    Private Sub vG3_MouseEnter(sender As Object, e As EventArgs) Handles TileG3.MouseEnter
+    Private Sub vG3_MouseEnter(sender As Object, e As EventArgs) Handles PictureG3.MouseEnter
         Dim vak As PictureBox = sender
         SetDropToegestaanJN(vak)
     End Sub
 
-    Private Sub vG3_Mouseleave(sender As Object, e As EventArgs) Handles TileG3.MouseLeave
+    Private Sub vG3_Mouseleave(sender As Object, e As EventArgs) Handles PictureG3.MouseLeave
         HideFocusFrame()
     End Sub
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vG3.
     ''' </summary>
-    Private Sub vG3_MouseDown(sender As Object, e As MouseEventArgs) Handles TileG3.MouseDown
+    Private Sub vG3_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureG3.MouseDown
         If GameState.Opponent = "Human" Or Not GameState.CurrentPlayer = "Zwart" Then
             If Not GameState.MoveInProgress Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -358,7 +358,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Re-checks vG3 only when the frame is hidden.
     ''' </summary>
-    Private Sub vG3_MouseHover(sender As Object, e As EventArgs) Handles TileG3.MouseHover
+    Private Sub vG3_MouseHover(sender As Object, e As EventArgs) Handles PictureG3.MouseHover
         If Not focuskader.Visible Then
 
             Dim vak As PictureBox = sender
@@ -372,19 +372,19 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Checks vG4 as soon as the pointer enters it.
     ''' </summary>
-    Private Sub vG4_MouseEnter(sender As Object, e As EventArgs) Handles TileG4.MouseEnter
+    Private Sub vG4_MouseEnter(sender As Object, e As EventArgs) Handles PictureG4.MouseEnter
         Dim vak As PictureBox = sender
         SetDropToegestaanJN(vak)
     End Sub
 
-    Private Sub vG4_Mouseleave(sender As Object, e As EventArgs) Handles TileG4.MouseLeave
+    Private Sub vG4_Mouseleave(sender As Object, e As EventArgs) Handles PictureG4.MouseLeave
         HideFocusFrame()
     End Sub
 
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vG4.
     ''' </summary>
-    Private Sub vG4_MouseDown(sender As Object, e As MouseEventArgs) Handles TileG4.MouseDown
+    Private Sub vG4_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureG4.MouseDown
         If GameState.Opponent = "Human" Or Not GameState.CurrentPlayer = "Zwart" Then
             If Not GameState.MoveInProgress Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -427,7 +427,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Re-checks vG4 only when the frame is hidden.
     ''' </summary>
-    Private Sub vG4_MouseHover(sender As Object, e As EventArgs) Handles TileG4.MouseHover
+    Private Sub vG4_MouseHover(sender As Object, e As EventArgs) Handles PictureG4.MouseHover
         If Not focuskader.Visible Then
 
             Dim vak As PictureBox = sender
@@ -441,19 +441,19 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Checks vG5 as soon as the pointer enters it.
     ''' </summary>
-    Private Sub vG5_MouseEnter(sender As Object, e As EventArgs) Handles TileG5.MouseEnter
+    Private Sub vG5_MouseEnter(sender As Object, e As EventArgs) Handles PictureG5.MouseEnter
         Dim vak As PictureBox = sender
         SetDropToegestaanJN(vak)
     End Sub
 
-    Private Sub vG5_Mouseleave(sender As Object, e As EventArgs) Handles TileG5.MouseLeave
+    Private Sub vG5_Mouseleave(sender As Object, e As EventArgs) Handles PictureG5.MouseLeave
         HideFocusFrame()
     End Sub
 
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vG5.
     ''' </summary>
-    Private Sub vG5_MouseDown(sender As Object, e As MouseEventArgs) Handles TileG5.MouseDown
+    Private Sub vG5_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureG5.MouseDown
         If GameState.Opponent = "Human" Or Not GameState.CurrentPlayer = "Zwart" Then
             If Not GameState.MoveInProgress Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -496,7 +496,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Re-checks vG5 only when the frame is hidden.
     ''' </summary>
-    Private Sub vG5_MouseHover(sender As Object, e As EventArgs) Handles TileG5.MouseHover
+    Private Sub vG5_MouseHover(sender As Object, e As EventArgs) Handles PictureG5.MouseHover
         If Not focuskader.Visible Then
 
             Dim vak As PictureBox = sender
@@ -512,18 +512,18 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Checks vG6 as soon as the pointer enters it.
     ''' </summary>
-    Private Sub vG6_MouseEnter(sender As Object, e As EventArgs) Handles TileG6.MouseEnter
+    Private Sub vG6_MouseEnter(sender As Object, e As EventArgs) Handles PictureG6.MouseEnter
         Dim vak As PictureBox = sender
         SetDropToegestaanJN(vak)
     End Sub
-    Private Sub vG6_Mouseleave(sender As Object, e As EventArgs) Handles TileG6.MouseLeave
+    Private Sub vG6_Mouseleave(sender As Object, e As EventArgs) Handles PictureG6.MouseLeave
         HideFocusFrame()
     End Sub
 
     ''' <summary>
     ''' Same rules as vF7_MouseDown, applied to vG6.
     ''' </summary>
-    Private Sub vG6_MouseDown(sender As Object, e As MouseEventArgs) Handles TileG6.MouseDown
+    Private Sub vG6_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureG6.MouseDown
         If GameState.Opponent = "Human" Or Not GameState.CurrentPlayer = "Zwart" Then
             If Not GameState.MoveInProgress Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -566,7 +566,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Re-checks vG6 only when the frame is hidden.
     ''' </summary>
-    Private Sub vG6_MouseHover(sender As Object, e As EventArgs) Handles TileG6.MouseHover
+    Private Sub vG6_MouseHover(sender As Object, e As EventArgs) Handles PictureG6.MouseHover
         If Not focuskader.Visible Then
 
             Dim vak As PictureBox = sender
@@ -581,7 +581,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Checks vG7 as soon as the pointer enters it.
     ''' </summary>
-    Private Sub vG7_MouseEnter(sender As Object, e As EventArgs) Handles TileG7.MouseEnter
+    Private Sub vG7_MouseEnter(sender As Object, e As EventArgs) Handles PictureG7.MouseEnter
         Dim vak As PictureBox = sender
         SetDropToegestaanJN(vak)
     End Sub
@@ -589,7 +589,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Hiding the frame on leave lets the next hover on a square run the drop check again.
     ''' </summary>
-    Private Sub vG7_Mouseleave(sender As Object, e As EventArgs) Handles TileG7.MouseLeave
+    Private Sub vG7_Mouseleave(sender As Object, e As EventArgs) Handles PictureG7.MouseLeave
         HideFocusFrame()
     End Sub
 

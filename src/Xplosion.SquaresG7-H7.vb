@@ -7,7 +7,7 @@ Partial Public Class Xplosion
     ''' and values. Every square has its own handler with this same body, so a change here has to be
     ''' made in each copy.
     ''' </summary>
-    Private Sub vG7_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileG7.MouseDown
+    Private Sub vG7_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictureG7.MouseDown
         ' Against a non-human opponent, clicks are ignored while it is Zwart's turn. This guard
         ' and the next one run before the button is tested, so right-click properties are also
         ' unavailable then.
@@ -87,7 +87,7 @@ Partial Public Class Xplosion
     ''' MouseHover fires once after the pointer rests on a square. The drop check is skipped while
     ''' the frame is already showing.
     ''' </summary>
-    Private Sub vG7_MouseHover(sender As System.Object, e As System.EventArgs) Handles TileG7.MouseHover
+    Private Sub vG7_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureG7.MouseHover
         If focuskader.Visible Then
             Exit Sub
         End If
@@ -99,7 +99,7 @@ Partial Public Class Xplosion
     ''' Entering a square re-evaluates it without the visibility check the hover handler has. Moving
     ''' from one square to the next therefore always refreshes the highlight.
     ''' </summary>
-    Private Sub vG8_MouseEnter(sender As System.Object, e As System.EventArgs) Handles TileG8.MouseEnter
+    Private Sub vG8_MouseEnter(sender As System.Object, e As System.EventArgs) Handles PictureG8.MouseEnter
         Dim picture_VEld As System.Windows.Forms.PictureBox = sender
         SetDropToegestaanJN(picture_VEld)
     End Sub
@@ -108,7 +108,7 @@ Partial Public Class Xplosion
     ''' Leaving a square hides the frame, so the highlight never stays on a square the pointer has
     ''' left.
     ''' </summary>
-    Private Sub vG8_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileG8.MouseLeave
+    Private Sub vG8_Mouseleave(sender As System.Object, e As System.EventArgs) Handles PictureG8.MouseLeave
         HideFocusFrame()
     End Sub
 
@@ -116,7 +116,7 @@ Partial Public Class Xplosion
     ''' Same body as vG7_MouseDown, including the turn and move-in-progress guards. Keep every copy
     ''' identical.
     ''' </summary>
-    Private Sub vG8_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileG8.MouseDown
+    Private Sub vG8_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictureG8.MouseDown
         If (GameState.Opponent <> "Human") Then
             If GameState.CurrentPlayer = "Zwart" Then Exit Sub
         End If
@@ -165,7 +165,7 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Same as vG7_MouseHover: no drop check while the frame is visible.
     ''' </summary>
-    Private Sub vG8_MouseHover(sender As System.Object, e As System.EventArgs) Handles TileG8.MouseHover
+    Private Sub vG8_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureG8.MouseHover
         If focuskader.Visible Then
             Exit Sub
         End If
@@ -176,16 +176,16 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' vH1 and the squares after it follow the same enter, leave, down and hover pattern as vG8.
     ''' </summary>
-    Private Sub vH1_MouseEnter(sender As System.Object, e As System.EventArgs) Handles TileH1.MouseEnter
+    Private Sub vH1_MouseEnter(sender As System.Object, e As System.EventArgs) Handles PictureH1.MouseEnter
         Dim picture_VEld As System.Windows.Forms.PictureBox = sender
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH1_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH1.MouseLeave
+    Private Sub vH1_Mouseleave(sender As System.Object, e As System.EventArgs) Handles PictureH1.MouseLeave
         HideFocusFrame()
     End Sub
 
-    Private Sub vH1_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH1.MouseDown
+    Private Sub vH1_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictureH1.MouseDown
         If (GameState.Opponent <> "Human") Then
             If GameState.CurrentPlayer = "Zwart" Then Exit Sub
         End If
@@ -231,7 +231,7 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vH1_MouseHover(sender As System.Object, e As System.EventArgs) Handles TileH1.MouseHover
+    Private Sub vH1_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureH1.MouseHover
         If focuskader.Visible Then
             Exit Sub
         End If
@@ -239,16 +239,16 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH2_MouseEnter(sender As System.Object, e As System.EventArgs) Handles TileH2.MouseEnter
+    Private Sub vH2_MouseEnter(sender As System.Object, e As System.EventArgs) Handles PictureH2.MouseEnter
         Dim picture_VEld As System.Windows.Forms.PictureBox = sender
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH2_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH2.MouseLeave
+    Private Sub vH2_Mouseleave(sender As System.Object, e As System.EventArgs) Handles PictureH2.MouseLeave
         HideFocusFrame()
     End Sub
 
-    Private Sub vH2_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH2.MouseDown
+    Private Sub vH2_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictureH2.MouseDown
         If (GameState.Opponent <> "Human") Then
             If GameState.CurrentPlayer = "Zwart" Then Exit Sub
         End If
@@ -294,7 +294,7 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vH2_MouseHover(sender As System.Object, e As System.EventArgs) Handles TileH2.MouseHover
+    Private Sub vH2_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureH2.MouseHover
         If focuskader.Visible Then
             Exit Sub
         End If
@@ -302,16 +302,16 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH3_MouseEnter(sender As System.Object, e As System.EventArgs) Handles TileH3.MouseEnter
+    Private Sub vH3_MouseEnter(sender As System.Object, e As System.EventArgs) Handles PictureH3.MouseEnter
         Dim picture_VEld As System.Windows.Forms.PictureBox = sender
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH3_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH3.MouseLeave
+    Private Sub vH3_Mouseleave(sender As System.Object, e As System.EventArgs) Handles PictureH3.MouseLeave
         HideFocusFrame()
     End Sub
 
-    Private Sub vH3_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH3.MouseDown
+    Private Sub vH3_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictureH3.MouseDown
         If (GameState.Opponent <> "Human") Then
             If GameState.CurrentPlayer = "Zwart" Then Exit Sub
         End If
@@ -357,7 +357,7 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vH3_MouseHover(sender As System.Object, e As System.EventArgs) Handles TileH3.MouseHover
+    Private Sub vH3_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureH3.MouseHover
         If focuskader.Visible Then
             Exit Sub
         End If
@@ -365,16 +365,16 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH4_MouseEnter(sender As System.Object, e As System.EventArgs) Handles TileH4.MouseEnter
+    Private Sub vH4_MouseEnter(sender As System.Object, e As System.EventArgs) Handles PictureH4.MouseEnter
         Dim picture_VEld As System.Windows.Forms.PictureBox = sender
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH4_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH4.MouseLeave
+    Private Sub vH4_Mouseleave(sender As System.Object, e As System.EventArgs) Handles PictureH4.MouseLeave
         HideFocusFrame()
     End Sub
 
-    Private Sub vH4_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH4.MouseDown
+    Private Sub vH4_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictureH4.MouseDown
         If (GameState.Opponent <> "Human") Then
             If GameState.CurrentPlayer = "Zwart" Then Exit Sub
         End If
@@ -420,7 +420,7 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vH4_MouseHover(sender As System.Object, e As System.EventArgs) Handles TileH4.MouseHover
+    Private Sub vH4_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureH4.MouseHover
         If focuskader.Visible Then
             Exit Sub
         End If
@@ -428,16 +428,16 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH5_MouseEnter(sender As System.Object, e As System.EventArgs) Handles TileH5.MouseEnter
+    Private Sub vH5_MouseEnter(sender As System.Object, e As System.EventArgs) Handles PictureH5.MouseEnter
         Dim picture_VEld As System.Windows.Forms.PictureBox = sender
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH5_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH5.MouseLeave
+    Private Sub vH5_Mouseleave(sender As System.Object, e As System.EventArgs) Handles PictureH5.MouseLeave
         HideFocusFrame()
     End Sub
 
-    Private Sub vH5_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH5.MouseDown
+    Private Sub vH5_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictureH5.MouseDown
         If (GameState.Opponent <> "Human") Then
             If GameState.CurrentPlayer = "Zwart" Then Exit Sub
         End If
@@ -483,7 +483,7 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vH5_MouseHover(sender As System.Object, e As System.EventArgs) Handles TileH5.MouseHover
+    Private Sub vH5_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureH5.MouseHover
         If focuskader.Visible Then
             Exit Sub
         End If
@@ -491,16 +491,16 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH6_MouseEnter(sender As System.Object, e As System.EventArgs) Handles TileH6.MouseEnter
+    Private Sub vH6_MouseEnter(sender As System.Object, e As System.EventArgs) Handles PictureH6.MouseEnter
         Dim picture_VEld As System.Windows.Forms.PictureBox = sender
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH6_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH6.MouseLeave
+    Private Sub vH6_Mouseleave(sender As System.Object, e As System.EventArgs) Handles PictureH6.MouseLeave
         HideFocusFrame()
     End Sub
 
-    Private Sub vH6_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TileH6.MouseDown
+    Private Sub vH6_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictureH6.MouseDown
         If (GameState.Opponent <> "Human") Then
             If GameState.CurrentPlayer = "Zwart" Then Exit Sub
         End If
@@ -546,7 +546,7 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vH6_MouseHover(sender As System.Object, e As System.EventArgs) Handles TileH6.MouseHover
+    Private Sub vH6_MouseHover(sender As System.Object, e As System.EventArgs) Handles PictureH6.MouseHover
         If focuskader.Visible Then
             Exit Sub
         End If
@@ -554,12 +554,12 @@ Partial Public Class Xplosion
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH7_MouseEnter(sender As System.Object, e As System.EventArgs) Handles TileH7.MouseEnter
+    Private Sub vH7_MouseEnter(sender As System.Object, e As System.EventArgs) Handles PictureH7.MouseEnter
         Dim picture_VEld As System.Windows.Forms.PictureBox = sender
         SetDropToegestaanJN(picture_VEld)
     End Sub
 
-    Private Sub vH7_Mouseleave(sender As System.Object, e As System.EventArgs) Handles TileH7.MouseLeave
+    Private Sub vH7_Mouseleave(sender As System.Object, e As System.EventArgs) Handles PictureH7.MouseLeave
         HideFocusFrame()
     End Sub
 

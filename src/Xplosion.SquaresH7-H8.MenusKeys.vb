@@ -1,7 +1,7 @@
 Partial Public Class Xplosion
     Inherits System.Windows.Forms.Form
 
-    Private Sub vH7_MouseDown(sender As Object, e As MouseEventArgs) Handles TileH7.MouseDown
+    Private Sub vH7_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureH7.MouseDown
 
         'Muis
         If GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress = True Then
@@ -65,7 +65,7 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vH7_MouseHover(sender As Object, e As System.EventArgs) Handles TileH7.MouseHover
+    Private Sub vH7_MouseHover(sender As Object, e As System.EventArgs) Handles PictureH7.MouseHover
 
         ' Only checked while the focus frame is hidden, so hovering does not redo the check for a
         ' frame already shown.
@@ -78,19 +78,19 @@ Partial Public Class Xplosion
     ''' <summary>
     ''' Unlike vH7, the drop check runs on every entry, whether or not the frame is shown.
     ''' </summary>
-    Private Sub vH8_MouseEnter(sender As Object, e As System.EventArgs) Handles TileH8.MouseEnter
+    Private Sub vH8_MouseEnter(sender As Object, e As System.EventArgs) Handles PictureH8.MouseEnter
         Dim dumpb As PictureBox = CType(sender, PictureBox)
         SetDropToegestaanJN(dumpb)
     End Sub
 
-    Private Sub vH8_Mouseleave(sender As Object, e As System.EventArgs) Handles TileH8.MouseLeave
+    Private Sub vH8_Mouseleave(sender As Object, e As System.EventArgs) Handles PictureH8.MouseLeave
         ' Leaving the field always hides the frame.
         HideFocusFrame()
 
 
     End Sub
 
-    Private Sub vH8_MouseDown(sender As Object, e As MouseEventArgs) Handles TileH8.MouseDown
+    Private Sub vH8_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureH8.MouseDown
         'Muis
         If GameState.Opponent <> "Human" And GameState.CurrentPlayer = "Zwart" Or GameState.MoveInProgress = True Then
             Exit Sub
@@ -147,7 +147,7 @@ Partial Public Class Xplosion
         End If
     End Sub
 
-    Private Sub vH8_MouseHover(sender As Object, e As System.EventArgs) Handles TileH8.MouseHover
+    Private Sub vH8_MouseHover(sender As Object, e As System.EventArgs) Handles PictureH8.MouseHover
 
         If focuskader.Visible = False Then
             Dim dumpb As PictureBox = CType(sender, PictureBox)

@@ -34,43 +34,43 @@ Partial Public Class Xplosion
         Me.PictureD7 = New System.Windows.Forms.PictureBox()
         Me.PictureD6 = New System.Windows.Forms.PictureBox()
         Me.PictureD5 = New System.Windows.Forms.PictureBox()
-        Me.TileD4 = New System.Windows.Forms.PictureBox()
-        Me.TileD3 = New System.Windows.Forms.PictureBox()
-        Me.TileD2 = New System.Windows.Forms.PictureBox()
-        Me.TileD1 = New System.Windows.Forms.PictureBox()
-        Me.TileD8 = New System.Windows.Forms.PictureBox()
-        Me.TileH7 = New System.Windows.Forms.PictureBox()
-        Me.TileH6 = New System.Windows.Forms.PictureBox()
-        Me.TileH5 = New System.Windows.Forms.PictureBox()
-        Me.TileH4 = New System.Windows.Forms.PictureBox()
-        Me.TileH3 = New System.Windows.Forms.PictureBox()
-        Me.TileH2 = New System.Windows.Forms.PictureBox()
-        Me.TileH1 = New System.Windows.Forms.PictureBox()
-        Me.TileH8 = New System.Windows.Forms.PictureBox()
-        Me.TileG8 = New System.Windows.Forms.PictureBox()
-        Me.TileG7 = New System.Windows.Forms.PictureBox()
-        Me.TileG6 = New System.Windows.Forms.PictureBox()
-        Me.TileG5 = New System.Windows.Forms.PictureBox()
-        Me.TileG4 = New System.Windows.Forms.PictureBox()
-        Me.TileG3 = New System.Windows.Forms.PictureBox()
-        Me.TileG2 = New System.Windows.Forms.PictureBox()
-        Me.TileG1 = New System.Windows.Forms.PictureBox()
-        Me.TileF7 = New System.Windows.Forms.PictureBox()
-        Me.TileF6 = New System.Windows.Forms.PictureBox()
-        Me.TileF5 = New System.Windows.Forms.PictureBox()
-        Me.TileF4 = New System.Windows.Forms.PictureBox()
-        Me.TileF3 = New System.Windows.Forms.PictureBox()
-        Me.TileF2 = New System.Windows.Forms.PictureBox()
-        Me.CellF1 = New System.Windows.Forms.PictureBox()
-        Me.CellF8 = New System.Windows.Forms.PictureBox()
-        Me.CellE8 = New System.Windows.Forms.PictureBox()
-        Me.CellE7 = New System.Windows.Forms.PictureBox()
-        Me.CellE6 = New System.Windows.Forms.PictureBox()
-        Me.CellE5 = New System.Windows.Forms.PictureBox()
-        Me.CellE4 = New System.Windows.Forms.PictureBox()
-        Me.CellE3 = New System.Windows.Forms.PictureBox()
-        Me.CellE2 = New System.Windows.Forms.PictureBox()
-        Me.CellE1 = New System.Windows.Forms.PictureBox()
+        Me.PictureD4 = New System.Windows.Forms.PictureBox()
+        Me.PictureD3 = New System.Windows.Forms.PictureBox()
+        Me.PictureD2 = New System.Windows.Forms.PictureBox()
+        Me.PictureD1 = New System.Windows.Forms.PictureBox()
+        Me.PictureD8 = New System.Windows.Forms.PictureBox()
+        Me.PictureH7 = New System.Windows.Forms.PictureBox()
+        Me.PictureH6 = New System.Windows.Forms.PictureBox()
+        Me.PictureH5 = New System.Windows.Forms.PictureBox()
+        Me.PictureH4 = New System.Windows.Forms.PictureBox()
+        Me.PictureH3 = New System.Windows.Forms.PictureBox()
+        Me.PictureH2 = New System.Windows.Forms.PictureBox()
+        Me.PictureH1 = New System.Windows.Forms.PictureBox()
+        Me.PictureH8 = New System.Windows.Forms.PictureBox()
+        Me.PictureG8 = New System.Windows.Forms.PictureBox()
+        Me.PictureG7 = New System.Windows.Forms.PictureBox()
+        Me.PictureG6 = New System.Windows.Forms.PictureBox()
+        Me.PictureG5 = New System.Windows.Forms.PictureBox()
+        Me.PictureG4 = New System.Windows.Forms.PictureBox()
+        Me.PictureG3 = New System.Windows.Forms.PictureBox()
+        Me.PictureG2 = New System.Windows.Forms.PictureBox()
+        Me.PictureG1 = New System.Windows.Forms.PictureBox()
+        Me.PictureF7 = New System.Windows.Forms.PictureBox()
+        Me.PictureF6 = New System.Windows.Forms.PictureBox()
+        Me.PictureF5 = New System.Windows.Forms.PictureBox()
+        Me.PictureF4 = New System.Windows.Forms.PictureBox()
+        Me.PictureF3 = New System.Windows.Forms.PictureBox()
+        Me.PictureF2 = New System.Windows.Forms.PictureBox()
+        Me.PictureF1 = New System.Windows.Forms.PictureBox()
+        Me.PictureF8 = New System.Windows.Forms.PictureBox()
+        Me.PictureE8 = New System.Windows.Forms.PictureBox()
+        Me.PictureE7 = New System.Windows.Forms.PictureBox()
+        Me.PictureE6 = New System.Windows.Forms.PictureBox()
+        Me.PictureE5 = New System.Windows.Forms.PictureBox()
+        Me.PictureE4 = New System.Windows.Forms.PictureBox()
+        Me.PictureE3 = New System.Windows.Forms.PictureBox()
+        Me.PictureE2 = New System.Windows.Forms.PictureBox()
+        Me.PictureE1 = New System.Windows.Forms.PictureBox()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -158,43 +158,43 @@ Partial Public Class Xplosion
         CType(Me.PictureD7, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureD6, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureD5, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileD4, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileD3, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileD2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileD1, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileD8, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileH7, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileH6, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileH5, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileH4, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileH3, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileH2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileH1, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileH8, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileG8, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileG7, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileG6, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileG5, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileG4, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileG3, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileG2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileG1, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileF7, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileF6, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileF5, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileF4, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileF3, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TileF2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellF1, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellF8, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellE8, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellE7, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellE6, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellE5, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellE4, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellE3, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellE2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CellE1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureD4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureD3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureD2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureD1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureD8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureH7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureH6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureH5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureH4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureH3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureH2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureH1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureH8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureG8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureG7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureG6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureG5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureG4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureG3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureG2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureG1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureF7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureF6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureF5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureF4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureF3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureF2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureF1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureF8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureE8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureE7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureE6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureE5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureE4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureE3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureE2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureE1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.MenuStrip1.SuspendLayout()
         Me.lbl_status.SuspendLayout()
         Me.Panel1.SuspendLayout()
@@ -491,375 +491,375 @@ Partial Public Class Xplosion
         Me.PictureD5.TabStop = False
         Me.PictureD5.Tag = "D5"
         '
-        'TileD4
-        '
-        Me.TileD4.Image = CType(resources.GetObject("vD4.Image"), System.Drawing.Image)
-        Me.TileD4.Location = New System.Drawing.Point(261, 275)
-        Me.TileD4.Name = "vD4"
-        Me.TileD4.Size = New System.Drawing.Size(75, 75)
-        Me.TileD4.TabIndex = 29
-        Me.TileD4.TabStop = False
-        Me.TileD4.Tag = "D4"
-        '
-        'TileD3
-        '
-        Me.TileD3.Image = CType(resources.GetObject("vD3.Image"), System.Drawing.Image)
-        Me.TileD3.Location = New System.Drawing.Point(186, 275)
-        Me.TileD3.Name = "vD3"
-        Me.TileD3.Size = New System.Drawing.Size(75, 75)
-        Me.TileD3.TabIndex = 28
-        Me.TileD3.TabStop = False
-        Me.TileD3.Tag = "D3"
-        '
-        'TileD2
-        '
-        Me.TileD2.Image = CType(resources.GetObject("vD2.Image"), System.Drawing.Image)
-        Me.TileD2.Location = New System.Drawing.Point(111, 275)
-        Me.TileD2.Name = "vD2"
-        Me.TileD2.Size = New System.Drawing.Size(75, 75)
-        Me.TileD2.TabIndex = 27
-        Me.TileD2.TabStop = False
-        Me.TileD2.Tag = "D2"
-        '
-        'TileD1
-        '
-        Me.TileD1.Image = CType(resources.GetObject("vD1.Image"), System.Drawing.Image)
-        Me.TileD1.Location = New System.Drawing.Point(36, 275)
-        Me.TileD1.Name = "vD1"
-        Me.TileD1.Size = New System.Drawing.Size(76, 75)
-        Me.TileD1.TabIndex = 26
-        Me.TileD1.TabStop = False
-        Me.TileD1.Tag = "D1"
-        '
-        'TileD8
-        '
-        Me.TileD8.Image = CType(resources.GetObject("vD8.Image"), System.Drawing.Image)
-        Me.TileD8.Location = New System.Drawing.Point(558, 275)
-        Me.TileD8.Name = "vD8"
-        Me.TileD8.Size = New System.Drawing.Size(75, 75)
-        Me.TileD8.TabIndex = 25
-        Me.TileD8.TabStop = False
-        Me.TileD8.Tag = "D8"
-        '
-        'TileH7
-        '
-        Me.TileH7.Image = CType(resources.GetObject("vH7.Image"), System.Drawing.Image)
-        Me.TileH7.Location = New System.Drawing.Point(484, 574)
-        Me.TileH7.Name = "vH7"
-        Me.TileH7.Size = New System.Drawing.Size(75, 75)
-        Me.TileH7.TabIndex = 64
-        Me.TileH7.TabStop = False
-        Me.TileH7.Tag = "H7"
-        '
-        'TileH6
-        '
-        Me.TileH6.Image = CType(resources.GetObject("vH6.Image"), System.Drawing.Image)
-        Me.TileH6.Location = New System.Drawing.Point(410, 574)
-        Me.TileH6.Name = "vH6"
-        Me.TileH6.Size = New System.Drawing.Size(75, 75)
-        Me.TileH6.TabIndex = 63
-        Me.TileH6.TabStop = False
-        Me.TileH6.Tag = "H6"
-        '
-        'TileH5
-        '
-        Me.TileH5.Image = CType(resources.GetObject("vH5.Image"), System.Drawing.Image)
-        Me.TileH5.Location = New System.Drawing.Point(335, 574)
-        Me.TileH5.Name = "vH5"
-        Me.TileH5.Size = New System.Drawing.Size(75, 75)
-        Me.TileH5.TabIndex = 62
-        Me.TileH5.TabStop = False
-        Me.TileH5.Tag = "H5"
-        '
-        'TileH4
-        '
-        Me.TileH4.Image = CType(resources.GetObject("vH4.Image"), System.Drawing.Image)
-        Me.TileH4.Location = New System.Drawing.Point(261, 574)
-        Me.TileH4.Name = "vH4"
-        Me.TileH4.Size = New System.Drawing.Size(75, 75)
-        Me.TileH4.TabIndex = 61
-        Me.TileH4.TabStop = False
-        Me.TileH4.Tag = "H4"
-        '
-        'TileH3
-        '
-        Me.TileH3.Image = CType(resources.GetObject("vH3.Image"), System.Drawing.Image)
-        Me.TileH3.Location = New System.Drawing.Point(186, 574)
-        Me.TileH3.Name = "vH3"
-        Me.TileH3.Size = New System.Drawing.Size(75, 75)
-        Me.TileH3.TabIndex = 60
-        Me.TileH3.TabStop = False
-        Me.TileH3.Tag = "H3"
-        '
-        'TileH2
-        '
-        Me.TileH2.Image = CType(resources.GetObject("vH2.Image"), System.Drawing.Image)
-        Me.TileH2.Location = New System.Drawing.Point(111, 574)
-        Me.TileH2.Name = "vH2"
-        Me.TileH2.Size = New System.Drawing.Size(75, 75)
-        Me.TileH2.TabIndex = 59
-        Me.TileH2.TabStop = False
-        Me.TileH2.Tag = "H2"
-        '
-        'TileH1
-        '
-        Me.TileH1.Image = CType(resources.GetObject("vH1.Image"), System.Drawing.Image)
-        Me.TileH1.Location = New System.Drawing.Point(36, 574)
-        Me.TileH1.Name = "vH1"
-        Me.TileH1.Size = New System.Drawing.Size(76, 75)
-        Me.TileH1.TabIndex = 58
-        Me.TileH1.TabStop = False
-        Me.TileH1.Tag = "H1"
-        '
-        'TileH8
-        '
-        Me.TileH8.Image = CType(resources.GetObject("vH8.Image"), System.Drawing.Image)
-        Me.TileH8.Location = New System.Drawing.Point(558, 574)
-        Me.TileH8.Name = "vH8"
-        Me.TileH8.Size = New System.Drawing.Size(75, 75)
-        Me.TileH8.TabIndex = 57
-        Me.TileH8.TabStop = False
-        Me.TileH8.Tag = "H8"
-        '
-        'TileG8
-        '
-        Me.TileG8.Image = CType(resources.GetObject("vG8.Image"), System.Drawing.Image)
-        Me.TileG8.Location = New System.Drawing.Point(559, 499)
-        Me.TileG8.Name = "vG8"
-        Me.TileG8.Size = New System.Drawing.Size(75, 75)
-        Me.TileG8.TabIndex = 56
-        Me.TileG8.TabStop = False
-        Me.TileG8.Tag = "G8"
-        '
-        'TileG7
-        '
-        Me.TileG7.Image = CType(resources.GetObject("vG7.Image"), System.Drawing.Image)
-        Me.TileG7.Location = New System.Drawing.Point(485, 499)
-        Me.TileG7.Name = "vG7"
-        Me.TileG7.Size = New System.Drawing.Size(75, 75)
-        Me.TileG7.TabIndex = 55
-        Me.TileG7.TabStop = False
-        Me.TileG7.Tag = "G7"
-        '
-        'TileG6
-        '
-        Me.TileG6.Image = CType(resources.GetObject("vG6.Image"), System.Drawing.Image)
-        Me.TileG6.Location = New System.Drawing.Point(410, 499)
-        Me.TileG6.Name = "vG6"
-        Me.TileG6.Size = New System.Drawing.Size(75, 75)
-        Me.TileG6.TabIndex = 54
-        Me.TileG6.TabStop = False
-        Me.TileG6.Tag = "G6"
-        '
-        'TileG5
-        '
-        Me.TileG5.Image = CType(resources.GetObject("vG5.Image"), System.Drawing.Image)
-        Me.TileG5.Location = New System.Drawing.Point(336, 499)
-        Me.TileG5.Name = "vG5"
-        Me.TileG5.Size = New System.Drawing.Size(75, 75)
-        Me.TileG5.TabIndex = 53
-        Me.TileG5.TabStop = False
-        Me.TileG5.Tag = "G5"
-        '
-        'TileG4
-        '
-        Me.TileG4.Image = CType(resources.GetObject("vG4.Image"), System.Drawing.Image)
-        Me.TileG4.Location = New System.Drawing.Point(261, 499)
-        Me.TileG4.Name = "vG4"
-        Me.TileG4.Size = New System.Drawing.Size(75, 75)
-        Me.TileG4.TabIndex = 52
-        Me.TileG4.TabStop = False
-        Me.TileG4.Tag = "G4"
-        '
-        'TileG3
-        '
-        Me.TileG3.Image = CType(resources.GetObject("vG3.Image"), System.Drawing.Image)
-        Me.TileG3.Location = New System.Drawing.Point(186, 499)
-        Me.TileG3.Name = "vG3"
-        Me.TileG3.Size = New System.Drawing.Size(75, 75)
-        Me.TileG3.TabIndex = 51
-        Me.TileG3.TabStop = False
-        Me.TileG3.Tag = "G3"
-        '
-        'TileG2
-        '
-        Me.TileG2.Image = CType(resources.GetObject("vG2.Image"), System.Drawing.Image)
-        Me.TileG2.Location = New System.Drawing.Point(111, 499)
-        Me.TileG2.Name = "vG2"
-        Me.TileG2.Size = New System.Drawing.Size(75, 75)
-        Me.TileG2.TabIndex = 50
-        Me.TileG2.TabStop = False
-        Me.TileG2.Tag = "G2"
-        '
-        'TileG1
-        '
-        Me.TileG1.Image = CType(resources.GetObject("vG1.Image"), System.Drawing.Image)
-        Me.TileG1.Location = New System.Drawing.Point(37, 499)
-        Me.TileG1.Name = "vG1"
-        Me.TileG1.Size = New System.Drawing.Size(75, 75)
-        Me.TileG1.TabIndex = 49
-        Me.TileG1.TabStop = False
-        Me.TileG1.Tag = "G1"
-        '
-        'TileF7
-        '
-        Me.TileF7.Image = CType(resources.GetObject("vF7.Image"), System.Drawing.Image)
-        Me.TileF7.Location = New System.Drawing.Point(485, 424)
-        Me.TileF7.Name = "vF7"
-        Me.TileF7.Size = New System.Drawing.Size(75, 75)
-        Me.TileF7.TabIndex = 48
-        Me.TileF7.TabStop = False
-        Me.TileF7.Tag = "F7"
-        '
-        'TileF6
-        '
-        Me.TileF6.Image = CType(resources.GetObject("vF6.Image"), System.Drawing.Image)
-        Me.TileF6.Location = New System.Drawing.Point(411, 424)
-        Me.TileF6.Name = "vF6"
-        Me.TileF6.Size = New System.Drawing.Size(75, 75)
-        Me.TileF6.TabIndex = 47
-        Me.TileF6.TabStop = False
-        Me.TileF6.Tag = "F6"
-        '
-        'TileF5
-        '
-        Me.TileF5.Image = CType(resources.GetObject("vF5.Image"), System.Drawing.Image)
-        Me.TileF5.Location = New System.Drawing.Point(336, 424)
-        Me.TileF5.Name = "vF5"
-        Me.TileF5.Size = New System.Drawing.Size(75, 75)
-        Me.TileF5.TabIndex = 46
-        Me.TileF5.TabStop = False
-        Me.TileF5.Tag = "F5"
-        '
-        'TileF4
-        '
-        Me.TileF4.Image = CType(resources.GetObject("vF4.Image"), System.Drawing.Image)
-        Me.TileF4.Location = New System.Drawing.Point(262, 424)
-        Me.TileF4.Name = "vF4"
-        Me.TileF4.Size = New System.Drawing.Size(75, 75)
-        Me.TileF4.TabIndex = 45
-        Me.TileF4.TabStop = False
-        Me.TileF4.Tag = "F4"
-        '
-        'TileF3
-        '
-        Me.TileF3.Image = CType(resources.GetObject("vF3.Image"), System.Drawing.Image)
-        Me.TileF3.Location = New System.Drawing.Point(187, 424)
-        Me.TileF3.Name = "vF3"
-        Me.TileF3.Size = New System.Drawing.Size(75, 75)
-        Me.TileF3.TabIndex = 44
-        Me.TileF3.TabStop = False
-        Me.TileF3.Tag = "F3"
-        '
-        'TileF2
-        '
-        Me.TileF2.Image = CType(resources.GetObject("vF2.Image"), System.Drawing.Image)
-        Me.TileF2.Location = New System.Drawing.Point(112, 424)
-        Me.TileF2.Name = "vF2"
-        Me.TileF2.Size = New System.Drawing.Size(75, 75)
-        Me.TileF2.TabIndex = 43
-        Me.TileF2.TabStop = False
-        Me.TileF2.Tag = "F2"
-        '
-        'CellF1
-        '
-        Me.CellF1.Image = CType(resources.GetObject("vF1.Image"), System.Drawing.Image)
-        Me.CellF1.Location = New System.Drawing.Point(37, 424)
-        Me.CellF1.Name = "vF1"
-        Me.CellF1.Size = New System.Drawing.Size(76, 75)
-        Me.CellF1.TabIndex = 42
-        Me.CellF1.TabStop = False
-        Me.CellF1.Tag = "F1"
-        '
-        'CellF8
-        '
-        Me.CellF8.Image = CType(resources.GetObject("vF8.Image"), System.Drawing.Image)
-        Me.CellF8.Location = New System.Drawing.Point(559, 424)
-        Me.CellF8.Name = "vF8"
-        Me.CellF8.Size = New System.Drawing.Size(75, 75)
-        Me.CellF8.TabIndex = 41
-        Me.CellF8.TabStop = False
-        Me.CellF8.Tag = "F8"
-        '
-        'CellE8
-        '
-        Me.CellE8.Image = CType(resources.GetObject("vE8.Image"), System.Drawing.Image)
-        Me.CellE8.Location = New System.Drawing.Point(559, 350)
-        Me.CellE8.Name = "vE8"
-        Me.CellE8.Size = New System.Drawing.Size(75, 75)
-        Me.CellE8.TabIndex = 40
-        Me.CellE8.TabStop = False
-        Me.CellE8.Tag = "E8"
-        '
-        'CellE7
-        '
-        Me.CellE7.Image = CType(resources.GetObject("vE7.Image"), System.Drawing.Image)
-        Me.CellE7.Location = New System.Drawing.Point(485, 350)
-        Me.CellE7.Name = "vE7"
-        Me.CellE7.Size = New System.Drawing.Size(75, 75)
-        Me.CellE7.TabIndex = 39
-        Me.CellE7.TabStop = False
-        Me.CellE7.Tag = "E7"
-        '
-        'CellE6
-        '
-        Me.CellE6.Image = CType(resources.GetObject("vE6.Image"), System.Drawing.Image)
-        Me.CellE6.Location = New System.Drawing.Point(410, 350)
-        Me.CellE6.Name = "vE6"
-        Me.CellE6.Size = New System.Drawing.Size(75, 75)
-        Me.CellE6.TabIndex = 38
-        Me.CellE6.TabStop = False
-        Me.CellE6.Tag = "E6"
-        '
-        'CellE5
-        '
-        Me.CellE5.Image = CType(resources.GetObject("vE5.Image"), System.Drawing.Image)
-        Me.CellE5.Location = New System.Drawing.Point(336, 350)
-        Me.CellE5.Name = "vE5"
-        Me.CellE5.Size = New System.Drawing.Size(75, 75)
-        Me.CellE5.TabIndex = 37
-        Me.CellE5.TabStop = False
-        Me.CellE5.Tag = "E5"
-        '
-        'CellE4
-        '
-        Me.CellE4.Image = CType(resources.GetObject("vE4.Image"), System.Drawing.Image)
-        Me.CellE4.Location = New System.Drawing.Point(261, 350)
-        Me.CellE4.Name = "vE4"
-        Me.CellE4.Size = New System.Drawing.Size(75, 75)
-        Me.CellE4.TabIndex = 36
-        Me.CellE4.TabStop = False
-        Me.CellE4.Tag = "E4"
-        '
-        'CellE3
-        '
-        Me.CellE3.Image = CType(resources.GetObject("vE3.Image"), System.Drawing.Image)
-        Me.CellE3.Location = New System.Drawing.Point(186, 350)
-        Me.CellE3.Name = "vE3"
-        Me.CellE3.Size = New System.Drawing.Size(75, 75)
-        Me.CellE3.TabIndex = 35
-        Me.CellE3.TabStop = False
-        Me.CellE3.Tag = "E3"
-        '
-        'CellE2
-        '
-        Me.CellE2.Image = CType(resources.GetObject("vE2.Image"), System.Drawing.Image)
-        Me.CellE2.Location = New System.Drawing.Point(111, 350)
-        Me.CellE2.Name = "vE2"
-        Me.CellE2.Size = New System.Drawing.Size(75, 75)
-        Me.CellE2.TabIndex = 34
-        Me.CellE2.TabStop = False
-        Me.CellE2.Tag = "E2"
-        '
-        'CellE1
-        '
-        Me.CellE1.Image = CType(resources.GetObject("vE1.Image"), System.Drawing.Image)
-        Me.CellE1.Location = New System.Drawing.Point(37, 350)
-        Me.CellE1.Name = "vE1"
-        Me.CellE1.Size = New System.Drawing.Size(75, 75)
-        Me.CellE1.TabIndex = 33
-        Me.CellE1.TabStop = False
-        Me.CellE1.Tag = "E1"
+        'PictureD4
+        '
+        Me.PictureD4.Image = CType(resources.GetObject("vD4.Image"), System.Drawing.Image)
+        Me.PictureD4.Location = New System.Drawing.Point(261, 275)
+        Me.PictureD4.Name = "vD4"
+        Me.PictureD4.Size = New System.Drawing.Size(75, 75)
+        Me.PictureD4.TabIndex = 29
+        Me.PictureD4.TabStop = False
+        Me.PictureD4.Tag = "D4"
+        '
+        'PictureD3
+        '
+        Me.PictureD3.Image = CType(resources.GetObject("vD3.Image"), System.Drawing.Image)
+        Me.PictureD3.Location = New System.Drawing.Point(186, 275)
+        Me.PictureD3.Name = "vD3"
+        Me.PictureD3.Size = New System.Drawing.Size(75, 75)
+        Me.PictureD3.TabIndex = 28
+        Me.PictureD3.TabStop = False
+        Me.PictureD3.Tag = "D3"
+        '
+        'PictureD2
+        '
+        Me.PictureD2.Image = CType(resources.GetObject("vD2.Image"), System.Drawing.Image)
+        Me.PictureD2.Location = New System.Drawing.Point(111, 275)
+        Me.PictureD2.Name = "vD2"
+        Me.PictureD2.Size = New System.Drawing.Size(75, 75)
+        Me.PictureD2.TabIndex = 27
+        Me.PictureD2.TabStop = False
+        Me.PictureD2.Tag = "D2"
+        '
+        'PictureD1
+        '
+        Me.PictureD1.Image = CType(resources.GetObject("vD1.Image"), System.Drawing.Image)
+        Me.PictureD1.Location = New System.Drawing.Point(36, 275)
+        Me.PictureD1.Name = "vD1"
+        Me.PictureD1.Size = New System.Drawing.Size(76, 75)
+        Me.PictureD1.TabIndex = 26
+        Me.PictureD1.TabStop = False
+        Me.PictureD1.Tag = "D1"
+        '
+        'PictureD8
+        '
+        Me.PictureD8.Image = CType(resources.GetObject("vD8.Image"), System.Drawing.Image)
+        Me.PictureD8.Location = New System.Drawing.Point(558, 275)
+        Me.PictureD8.Name = "vD8"
+        Me.PictureD8.Size = New System.Drawing.Size(75, 75)
+        Me.PictureD8.TabIndex = 25
+        Me.PictureD8.TabStop = False
+        Me.PictureD8.Tag = "D8"
+        '
+        'PictureH7
+        '
+        Me.PictureH7.Image = CType(resources.GetObject("vH7.Image"), System.Drawing.Image)
+        Me.PictureH7.Location = New System.Drawing.Point(484, 574)
+        Me.PictureH7.Name = "vH7"
+        Me.PictureH7.Size = New System.Drawing.Size(75, 75)
+        Me.PictureH7.TabIndex = 64
+        Me.PictureH7.TabStop = False
+        Me.PictureH7.Tag = "H7"
+        '
+        'PictureH6
+        '
+        Me.PictureH6.Image = CType(resources.GetObject("vH6.Image"), System.Drawing.Image)
+        Me.PictureH6.Location = New System.Drawing.Point(410, 574)
+        Me.PictureH6.Name = "vH6"
+        Me.PictureH6.Size = New System.Drawing.Size(75, 75)
+        Me.PictureH6.TabIndex = 63
+        Me.PictureH6.TabStop = False
+        Me.PictureH6.Tag = "H6"
+        '
+        'PictureH5
+        '
+        Me.PictureH5.Image = CType(resources.GetObject("vH5.Image"), System.Drawing.Image)
+        Me.PictureH5.Location = New System.Drawing.Point(335, 574)
+        Me.PictureH5.Name = "vH5"
+        Me.PictureH5.Size = New System.Drawing.Size(75, 75)
+        Me.PictureH5.TabIndex = 62
+        Me.PictureH5.TabStop = False
+        Me.PictureH5.Tag = "H5"
+        '
+        'PictureH4
+        '
+        Me.PictureH4.Image = CType(resources.GetObject("vH4.Image"), System.Drawing.Image)
+        Me.PictureH4.Location = New System.Drawing.Point(261, 574)
+        Me.PictureH4.Name = "vH4"
+        Me.PictureH4.Size = New System.Drawing.Size(75, 75)
+        Me.PictureH4.TabIndex = 61
+        Me.PictureH4.TabStop = False
+        Me.PictureH4.Tag = "H4"
+        '
+        'PictureH3
+        '
+        Me.PictureH3.Image = CType(resources.GetObject("vH3.Image"), System.Drawing.Image)
+        Me.PictureH3.Location = New System.Drawing.Point(186, 574)
+        Me.PictureH3.Name = "vH3"
+        Me.PictureH3.Size = New System.Drawing.Size(75, 75)
+        Me.PictureH3.TabIndex = 60
+        Me.PictureH3.TabStop = False
+        Me.PictureH3.Tag = "H3"
+        '
+        'PictureH2
+        '
+        Me.PictureH2.Image = CType(resources.GetObject("vH2.Image"), System.Drawing.Image)
+        Me.PictureH2.Location = New System.Drawing.Point(111, 574)
+        Me.PictureH2.Name = "vH2"
+        Me.PictureH2.Size = New System.Drawing.Size(75, 75)
+        Me.PictureH2.TabIndex = 59
+        Me.PictureH2.TabStop = False
+        Me.PictureH2.Tag = "H2"
+        '
+        'PictureH1
+        '
+        Me.PictureH1.Image = CType(resources.GetObject("vH1.Image"), System.Drawing.Image)
+        Me.PictureH1.Location = New System.Drawing.Point(36, 574)
+        Me.PictureH1.Name = "vH1"
+        Me.PictureH1.Size = New System.Drawing.Size(76, 75)
+        Me.PictureH1.TabIndex = 58
+        Me.PictureH1.TabStop = False
+        Me.PictureH1.Tag = "H1"
+        '
+        'PictureH8
+        '
+        Me.PictureH8.Image = CType(resources.GetObject("vH8.Image"), System.Drawing.Image)
+        Me.PictureH8.Location = New System.Drawing.Point(558, 574)
+        Me.PictureH8.Name = "vH8"
+        Me.PictureH8.Size = New System.Drawing.Size(75, 75)
+        Me.PictureH8.TabIndex = 57
+        Me.PictureH8.TabStop = False
+        Me.PictureH8.Tag = "H8"
+        '
+        'PictureG8
+        '
+        Me.PictureG8.Image = CType(resources.GetObject("vG8.Image"), System.Drawing.Image)
+        Me.PictureG8.Location = New System.Drawing.Point(559, 499)
+        Me.PictureG8.Name = "vG8"
+        Me.PictureG8.Size = New System.Drawing.Size(75, 75)
+        Me.PictureG8.TabIndex = 56
+        Me.PictureG8.TabStop = False
+        Me.PictureG8.Tag = "G8"
+        '
+        'PictureG7
+        '
+        Me.PictureG7.Image = CType(resources.GetObject("vG7.Image"), System.Drawing.Image)
+        Me.PictureG7.Location = New System.Drawing.Point(485, 499)
+        Me.PictureG7.Name = "vG7"
+        Me.PictureG7.Size = New System.Drawing.Size(75, 75)
+        Me.PictureG7.TabIndex = 55
+        Me.PictureG7.TabStop = False
+        Me.PictureG7.Tag = "G7"
+        '
+        'PictureG6
+        '
+        Me.PictureG6.Image = CType(resources.GetObject("vG6.Image"), System.Drawing.Image)
+        Me.PictureG6.Location = New System.Drawing.Point(410, 499)
+        Me.PictureG6.Name = "vG6"
+        Me.PictureG6.Size = New System.Drawing.Size(75, 75)
+        Me.PictureG6.TabIndex = 54
+        Me.PictureG6.TabStop = False
+        Me.PictureG6.Tag = "G6"
+        '
+        'PictureG5
+        '
+        Me.PictureG5.Image = CType(resources.GetObject("vG5.Image"), System.Drawing.Image)
+        Me.PictureG5.Location = New System.Drawing.Point(336, 499)
+        Me.PictureG5.Name = "vG5"
+        Me.PictureG5.Size = New System.Drawing.Size(75, 75)
+        Me.PictureG5.TabIndex = 53
+        Me.PictureG5.TabStop = False
+        Me.PictureG5.Tag = "G5"
+        '
+        'PictureG4
+        '
+        Me.PictureG4.Image = CType(resources.GetObject("vG4.Image"), System.Drawing.Image)
+        Me.PictureG4.Location = New System.Drawing.Point(261, 499)
+        Me.PictureG4.Name = "vG4"
+        Me.PictureG4.Size = New System.Drawing.Size(75, 75)
+        Me.PictureG4.TabIndex = 52
+        Me.PictureG4.TabStop = False
+        Me.PictureG4.Tag = "G4"
+        '
+        'PictureG3
+        '
+        Me.PictureG3.Image = CType(resources.GetObject("vG3.Image"), System.Drawing.Image)
+        Me.PictureG3.Location = New System.Drawing.Point(186, 499)
+        Me.PictureG3.Name = "vG3"
+        Me.PictureG3.Size = New System.Drawing.Size(75, 75)
+        Me.PictureG3.TabIndex = 51
+        Me.PictureG3.TabStop = False
+        Me.PictureG3.Tag = "G3"
+        '
+        'PictureG2
+        '
+        Me.PictureG2.Image = CType(resources.GetObject("vG2.Image"), System.Drawing.Image)
+        Me.PictureG2.Location = New System.Drawing.Point(111, 499)
+        Me.PictureG2.Name = "vG2"
+        Me.PictureG2.Size = New System.Drawing.Size(75, 75)
+        Me.PictureG2.TabIndex = 50
+        Me.PictureG2.TabStop = False
+        Me.PictureG2.Tag = "G2"
+        '
+        'PictureG1
+        '
+        Me.PictureG1.Image = CType(resources.GetObject("vG1.Image"), System.Drawing.Image)
+        Me.PictureG1.Location = New System.Drawing.Point(37, 499)
+        Me.PictureG1.Name = "vG1"
+        Me.PictureG1.Size = New System.Drawing.Size(75, 75)
+        Me.PictureG1.TabIndex = 49
+        Me.PictureG1.TabStop = False
+        Me.PictureG1.Tag = "G1"
+        '
+        'PictureF7
+        '
+        Me.PictureF7.Image = CType(resources.GetObject("vF7.Image"), System.Drawing.Image)
+        Me.PictureF7.Location = New System.Drawing.Point(485, 424)
+        Me.PictureF7.Name = "vF7"
+        Me.PictureF7.Size = New System.Drawing.Size(75, 75)
+        Me.PictureF7.TabIndex = 48
+        Me.PictureF7.TabStop = False
+        Me.PictureF7.Tag = "F7"
+        '
+        'PictureF6
+        '
+        Me.PictureF6.Image = CType(resources.GetObject("vF6.Image"), System.Drawing.Image)
+        Me.PictureF6.Location = New System.Drawing.Point(411, 424)
+        Me.PictureF6.Name = "vF6"
+        Me.PictureF6.Size = New System.Drawing.Size(75, 75)
+        Me.PictureF6.TabIndex = 47
+        Me.PictureF6.TabStop = False
+        Me.PictureF6.Tag = "F6"
+        '
+        'PictureF5
+        '
+        Me.PictureF5.Image = CType(resources.GetObject("vF5.Image"), System.Drawing.Image)
+        Me.PictureF5.Location = New System.Drawing.Point(336, 424)
+        Me.PictureF5.Name = "vF5"
+        Me.PictureF5.Size = New System.Drawing.Size(75, 75)
+        Me.PictureF5.TabIndex = 46
+        Me.PictureF5.TabStop = False
+        Me.PictureF5.Tag = "F5"
+        '
+        'PictureF4
+        '
+        Me.PictureF4.Image = CType(resources.GetObject("vF4.Image"), System.Drawing.Image)
+        Me.PictureF4.Location = New System.Drawing.Point(262, 424)
+        Me.PictureF4.Name = "vF4"
+        Me.PictureF4.Size = New System.Drawing.Size(75, 75)
+        Me.PictureF4.TabIndex = 45
+        Me.PictureF4.TabStop = False
+        Me.PictureF4.Tag = "F4"
+        '
+        'PictureF3
+        '
+        Me.PictureF3.Image = CType(resources.GetObject("vF3.Image"), System.Drawing.Image)
+        Me.PictureF3.Location = New System.Drawing.Point(187, 424)
+        Me.PictureF3.Name = "vF3"
+        Me.PictureF3.Size = New System.Drawing.Size(75, 75)
+        Me.PictureF3.TabIndex = 44
+        Me.PictureF3.TabStop = False
+        Me.PictureF3.Tag = "F3"
+        '
+        'PictureF2
+        '
+        Me.PictureF2.Image = CType(resources.GetObject("vF2.Image"), System.Drawing.Image)
+        Me.PictureF2.Location = New System.Drawing.Point(112, 424)
+        Me.PictureF2.Name = "vF2"
+        Me.PictureF2.Size = New System.Drawing.Size(75, 75)
+        Me.PictureF2.TabIndex = 43
+        Me.PictureF2.TabStop = False
+        Me.PictureF2.Tag = "F2"
+        '
+        'PictureF1
+        '
+        Me.PictureF1.Image = CType(resources.GetObject("vF1.Image"), System.Drawing.Image)
+        Me.PictureF1.Location = New System.Drawing.Point(37, 424)
+        Me.PictureF1.Name = "vF1"
+        Me.PictureF1.Size = New System.Drawing.Size(76, 75)
+        Me.PictureF1.TabIndex = 42
+        Me.PictureF1.TabStop = False
+        Me.PictureF1.Tag = "F1"
+        '
+        'PictureF8
+        '
+        Me.PictureF8.Image = CType(resources.GetObject("vF8.Image"), System.Drawing.Image)
+        Me.PictureF8.Location = New System.Drawing.Point(559, 424)
+        Me.PictureF8.Name = "vF8"
+        Me.PictureF8.Size = New System.Drawing.Size(75, 75)
+        Me.PictureF8.TabIndex = 41
+        Me.PictureF8.TabStop = False
+        Me.PictureF8.Tag = "F8"
+        '
+        'PictureE8
+        '
+        Me.PictureE8.Image = CType(resources.GetObject("vE8.Image"), System.Drawing.Image)
+        Me.PictureE8.Location = New System.Drawing.Point(559, 350)
+        Me.PictureE8.Name = "vE8"
+        Me.PictureE8.Size = New System.Drawing.Size(75, 75)
+        Me.PictureE8.TabIndex = 40
+        Me.PictureE8.TabStop = False
+        Me.PictureE8.Tag = "E8"
+        '
+        'PictureE7
+        '
+        Me.PictureE7.Image = CType(resources.GetObject("vE7.Image"), System.Drawing.Image)
+        Me.PictureE7.Location = New System.Drawing.Point(485, 350)
+        Me.PictureE7.Name = "vE7"
+        Me.PictureE7.Size = New System.Drawing.Size(75, 75)
+        Me.PictureE7.TabIndex = 39
+        Me.PictureE7.TabStop = False
+        Me.PictureE7.Tag = "E7"
+        '
+        'PictureE6
+        '
+        Me.PictureE6.Image = CType(resources.GetObject("vE6.Image"), System.Drawing.Image)
+        Me.PictureE6.Location = New System.Drawing.Point(410, 350)
+        Me.PictureE6.Name = "vE6"
+        Me.PictureE6.Size = New System.Drawing.Size(75, 75)
+        Me.PictureE6.TabIndex = 38
+        Me.PictureE6.TabStop = False
+        Me.PictureE6.Tag = "E6"
+        '
+        'PictureE5
+        '
+        Me.PictureE5.Image = CType(resources.GetObject("vE5.Image"), System.Drawing.Image)
+        Me.PictureE5.Location = New System.Drawing.Point(336, 350)
+        Me.PictureE5.Name = "vE5"
+        Me.PictureE5.Size = New System.Drawing.Size(75, 75)
+        Me.PictureE5.TabIndex = 37
+        Me.PictureE5.TabStop = False
+        Me.PictureE5.Tag = "E5"
+        '
+        'PictureE4
+        '
+        Me.PictureE4.Image = CType(resources.GetObject("vE4.Image"), System.Drawing.Image)
+        Me.PictureE4.Location = New System.Drawing.Point(261, 350)
+        Me.PictureE4.Name = "vE4"
+        Me.PictureE4.Size = New System.Drawing.Size(75, 75)
+        Me.PictureE4.TabIndex = 36
+        Me.PictureE4.TabStop = False
+        Me.PictureE4.Tag = "E4"
+        '
+        'PictureE3
+        '
+        Me.PictureE3.Image = CType(resources.GetObject("vE3.Image"), System.Drawing.Image)
+        Me.PictureE3.Location = New System.Drawing.Point(186, 350)
+        Me.PictureE3.Name = "vE3"
+        Me.PictureE3.Size = New System.Drawing.Size(75, 75)
+        Me.PictureE3.TabIndex = 35
+        Me.PictureE3.TabStop = False
+        Me.PictureE3.Tag = "E3"
+        '
+        'PictureE2
+        '
+        Me.PictureE2.Image = CType(resources.GetObject("vE2.Image"), System.Drawing.Image)
+        Me.PictureE2.Location = New System.Drawing.Point(111, 350)
+        Me.PictureE2.Name = "vE2"
+        Me.PictureE2.Size = New System.Drawing.Size(75, 75)
+        Me.PictureE2.TabIndex = 34
+        Me.PictureE2.TabStop = False
+        Me.PictureE2.Tag = "E2"
+        '
+        'PictureE1
+        '
+        Me.PictureE1.Image = CType(resources.GetObject("vE1.Image"), System.Drawing.Image)
+        Me.PictureE1.Location = New System.Drawing.Point(37, 350)
+        Me.PictureE1.Name = "vE1"
+        Me.PictureE1.Size = New System.Drawing.Size(75, 75)
+        Me.PictureE1.TabIndex = 33
+        Me.PictureE1.TabStop = False
+        Me.PictureE1.Tag = "E1"
         '
         'MenuStrip1
         '
@@ -1482,46 +1482,46 @@ Partial Public Class Xplosion
         Me.Controls.Add(Me.lbl2)
         Me.Controls.Add(Me.lbl1)
         Me.Controls.Add(Me.lbl_status)
-        Me.Controls.Add(Me.TileH7)
-        Me.Controls.Add(Me.TileH6)
-        Me.Controls.Add(Me.TileH5)
-        Me.Controls.Add(Me.TileH4)
-        Me.Controls.Add(Me.TileH3)
-        Me.Controls.Add(Me.TileH2)
-        Me.Controls.Add(Me.TileH1)
-        Me.Controls.Add(Me.TileH8)
-        Me.Controls.Add(Me.TileG8)
-        Me.Controls.Add(Me.TileG7)
-        Me.Controls.Add(Me.TileG6)
-        Me.Controls.Add(Me.TileG5)
-        Me.Controls.Add(Me.TileG4)
-        Me.Controls.Add(Me.TileG3)
-        Me.Controls.Add(Me.TileG2)
-        Me.Controls.Add(Me.TileG1)
-        Me.Controls.Add(Me.TileF7)
-        Me.Controls.Add(Me.TileF6)
-        Me.Controls.Add(Me.TileF5)
-        Me.Controls.Add(Me.TileF4)
-        Me.Controls.Add(Me.TileF3)
-        Me.Controls.Add(Me.TileF2)
-        Me.Controls.Add(Me.CellF1)
-        Me.Controls.Add(Me.CellF8)
-        Me.Controls.Add(Me.CellE8)
-        Me.Controls.Add(Me.CellE7)
-        Me.Controls.Add(Me.CellE6)
-        Me.Controls.Add(Me.CellE5)
-        Me.Controls.Add(Me.CellE4)
-        Me.Controls.Add(Me.CellE3)
-        Me.Controls.Add(Me.CellE2)
-        Me.Controls.Add(Me.CellE1)
+        Me.Controls.Add(Me.PictureH7)
+        Me.Controls.Add(Me.PictureH6)
+        Me.Controls.Add(Me.PictureH5)
+        Me.Controls.Add(Me.PictureH4)
+        Me.Controls.Add(Me.PictureH3)
+        Me.Controls.Add(Me.PictureH2)
+        Me.Controls.Add(Me.PictureH1)
+        Me.Controls.Add(Me.PictureH8)
+        Me.Controls.Add(Me.PictureG8)
+        Me.Controls.Add(Me.PictureG7)
+        Me.Controls.Add(Me.PictureG6)
+        Me.Controls.Add(Me.PictureG5)
+        Me.Controls.Add(Me.PictureG4)
+        Me.Controls.Add(Me.PictureG3)
+        Me.Controls.Add(Me.PictureG2)
+        Me.Controls.Add(Me.PictureG1)
+        Me.Controls.Add(Me.PictureF7)
+        Me.Controls.Add(Me.PictureF6)
+        Me.Controls.Add(Me.PictureF5)
+        Me.Controls.Add(Me.PictureF4)
+        Me.Controls.Add(Me.PictureF3)
+        Me.Controls.Add(Me.PictureF2)
+        Me.Controls.Add(Me.PictureF1)
+        Me.Controls.Add(Me.PictureF8)
+        Me.Controls.Add(Me.PictureE8)
+        Me.Controls.Add(Me.PictureE7)
+        Me.Controls.Add(Me.PictureE6)
+        Me.Controls.Add(Me.PictureE5)
+        Me.Controls.Add(Me.PictureE4)
+        Me.Controls.Add(Me.PictureE3)
+        Me.Controls.Add(Me.PictureE2)
+        Me.Controls.Add(Me.PictureE1)
         Me.Controls.Add(Me.PictureD7)
         Me.Controls.Add(Me.PictureD6)
         Me.Controls.Add(Me.PictureD5)
-        Me.Controls.Add(Me.TileD4)
-        Me.Controls.Add(Me.TileD3)
-        Me.Controls.Add(Me.TileD2)
-        Me.Controls.Add(Me.TileD1)
-        Me.Controls.Add(Me.TileD8)
+        Me.Controls.Add(Me.PictureD4)
+        Me.Controls.Add(Me.PictureD3)
+        Me.Controls.Add(Me.PictureD2)
+        Me.Controls.Add(Me.PictureD1)
+        Me.Controls.Add(Me.PictureD8)
         Me.Controls.Add(Me.PictureC8)
         Me.Controls.Add(Me.PictureC7)
         Me.Controls.Add(Me.PictureC6)
@@ -1581,43 +1581,43 @@ Partial Public Class Xplosion
         CType(Me.PictureD7, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PictureD6, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PictureD5, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileD4, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileD3, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileD2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileD1, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileD8, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileH7, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileH6, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileH5, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileH4, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileH3, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileH2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileH1, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileH8, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileG8, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileG7, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileG6, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileG5, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileG4, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileG3, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileG2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileG1, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileF7, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileF6, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileF5, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileF4, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileF3, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TileF2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellF1, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellF8, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellE8, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellE7, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellE6, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellE5, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellE4, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellE3, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellE2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CellE1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureD4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureD3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureD2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureD1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureD8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureH7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureH6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureH5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureH4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureH3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureH2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureH1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureH8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureG8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureG7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureG6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureG5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureG4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureG3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureG2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureG1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureF7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureF6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureF5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureF4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureF3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureF2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureF1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureF8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureE8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureE7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureE6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureE5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureE4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureE3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureE2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureE1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.MenuStrip1.ResumeLayout(False)
         Me.MenuStrip1.PerformLayout()
         Me.lbl_status.ResumeLayout(False)
