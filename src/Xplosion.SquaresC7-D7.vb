@@ -34,7 +34,7 @@ Partial Public Class Xplosion
 				MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
 			End If
 		ElseIf e.Button = System.Windows.Forms.MouseButtons.Right Then
-			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim tz As String
+			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim MsgToShow As String
 			' Only "Wit", "Zwart" and "Geen" are mapped. Any other Kleur leaves val empty, so the
 			' Owner line shows nothing.
 			Select Case GameState.MatrixPos(ix).Kleur
@@ -44,22 +44,22 @@ Partial Public Class Xplosion
 			End Select
 			' CStr keeps "+" as string joining rather than numeric addition. Waarde 2 and Max 3
 			' show as "Current Value : 2" and "Maximum Value : 3" on separate lines.
-			tz = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
-			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
+			MsgToShow = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
+			MsgBox(MsgToShow, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
 
 	Private Sub vC7_MouseHover(sender As Object, e As EventArgs) Handles pictureC7.MouseHover
 		' In a single-line If, every statement after Then, including the Dim and the call, runs
 		' only when the frame is hidden. While it is visible, hovering does not recompute.
-		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
+		If Not (Focuskader.Visible) Then Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	''' <summary>
 	''' Unlike hover, entering a square always re-evaluates, whatever the frame's visibility.
 	''' </summary>
 	Private Sub vC8_MouseEnter(sender As Object, e As EventArgs) Handles pictureC8.MouseEnter
-		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
+		Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	''' <summary>
@@ -91,14 +91,14 @@ Partial Public Class Xplosion
 				MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
 			End If
 		ElseIf e.Button = System.Windows.Forms.MouseButtons.Right Then
-			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim tz As String
+			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim MsgToShow As String
 			Select Case GameState.MatrixPos(ix).Kleur
 				Case "Wit" : val = "White"
 				Case "Zwart" : val = "Black"
 				Case "Geen" : val = "None"
 			End Select
-			tz = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
-			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
+			MsgToShow = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
+			MsgBox(MsgToShow, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
 
@@ -107,11 +107,11 @@ Partial Public Class Xplosion
 	''' The frame check stops repeated hovers from re-running SetDropToegestaanJN while it is shown.
 	''' </summary>
 	Private Sub vC8_MouseHover(sender As Object, e As EventArgs) Handles pictureC8.MouseHover
-		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
+		If Not (Focuskader.Visible) Then Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD1_MouseEnter(sender As Object, e As EventArgs) Handles PictureD1.MouseEnter
-		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
+		Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD1_Mouseleave(sender As Object, e As EventArgs) Handles PictureD1.MouseLeave
@@ -137,23 +137,23 @@ Partial Public Class Xplosion
 				MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
 			End If
 		ElseIf e.Button = System.Windows.Forms.MouseButtons.Right Then
-			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim tz As String
+			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim MsgToShow As String
 			' Unmapped Kleur values leave the Owner line blank.
 			Select Case GameState.MatrixPos(ix).Kleur
 				Case "Wit" : val = "White"
 				Case "Zwart" : val = "Black"
 				Case "Geen" : val = "None"
 			End Select
-			tz = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
-			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
+			MsgToShow = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
+			MsgBox(MsgToShow, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
 	Private Sub vD1_MouseHover(sender As Object, e As EventArgs) Handles PictureD1.MouseHover
-		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
+		If Not (Focuskader.Visible) Then Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD2_MouseEnter(sender As Object, e As EventArgs) Handles PictureD2.MouseEnter
-		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
+		Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD2_Mouseleave(sender As Object, e As EventArgs) Handles PictureD2.MouseLeave
@@ -177,22 +177,22 @@ Partial Public Class Xplosion
 				MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
 			End If
 		ElseIf e.Button = System.Windows.Forms.MouseButtons.Right Then
-			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim tz As String
+			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim MsgToShow As String
 			Select Case GameState.MatrixPos(ix).Kleur
 				Case "Wit" : val = "White"
 				Case "Zwart" : val = "Black"
 				Case "Geen" : val = "None"
 			End Select
-			tz = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
-			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
+			MsgToShow = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
+			MsgBox(MsgToShow, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
 	Private Sub vD2_MouseHover(sender As Object, e As EventArgs) Handles PictureD2.MouseHover
-		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
+		If Not (Focuskader.Visible) Then Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD3_MouseEnter(sender As Object, e As EventArgs) Handles PictureD3.MouseEnter
-		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
+		Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD3_Mouseleave(sender As Object, e As EventArgs) Handles PictureD3.MouseLeave
@@ -216,22 +216,22 @@ Partial Public Class Xplosion
 				MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
 			End If
 		ElseIf e.Button = System.Windows.Forms.MouseButtons.Right Then
-			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim tz As String
+			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim MsgToShow As String
 			Select Case GameState.MatrixPos(ix).Kleur
 				Case "Wit" : val = "White"
 				Case "Zwart" : val = "Black"
 				Case "Geen" : val = "None"
 			End Select
-			tz = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
-			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
+			MsgToShow = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
+			MsgBox(MsgToShow, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
 	Private Sub vD3_MouseHover(sender As Object, e As EventArgs) Handles PictureD3.MouseHover
-		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
+		If Not (Focuskader.Visible) Then Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD4_MouseEnter(sender As Object, e As EventArgs) Handles PictureD4.MouseEnter
-		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
+		Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD4_Mouseleave(sender As Object, e As EventArgs) Handles PictureD4.MouseLeave
@@ -255,22 +255,22 @@ Partial Public Class Xplosion
 				MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
 			End If
 		ElseIf e.Button = System.Windows.Forms.MouseButtons.Right Then
-			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim tz As String
+			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim MsgToShow As String
 			Select Case GameState.MatrixPos(ix).Kleur
 				Case "Wit" : val = "White"
 				Case "Zwart" : val = "Black"
 				Case "Geen" : val = "None"
 			End Select
-			tz = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
-			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
+			MsgToShow = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
+			MsgBox(MsgToShow, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
 	Private Sub vD4_MouseHover(sender As Object, e As EventArgs) Handles PictureD4.MouseHover
-		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
+		If Not (Focuskader.Visible) Then Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD5_MouseEnter(sender As Object, e As EventArgs) Handles pictureD5.MouseEnter
-		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
+		Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD5_Mouseleave(sender As Object, e As EventArgs) Handles pictureD5.MouseLeave
@@ -294,22 +294,22 @@ Partial Public Class Xplosion
 				MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
 			End If
 		ElseIf e.Button = System.Windows.Forms.MouseButtons.Right Then
-			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim tz As String
+			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim MsgToShow As String
 			Select Case GameState.MatrixPos(ix).Kleur
 				Case "Wit" : val = "White"
 				Case "Zwart" : val = "Black"
 				Case "Geen" : val = "None"
 			End Select
-			tz = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
-			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
+			MsgToShow = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
+			MsgBox(MsgToShow, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
 	Private Sub vD5_MouseHover(sender As Object, e As EventArgs) Handles pictureD5.MouseHover
-		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
+		If Not (Focuskader.Visible) Then Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD6_MouseEnter(sender As Object, e As EventArgs) Handles pictureD6.MouseEnter
-		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
+		Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD6_Mouseleave(sender As Object, e As EventArgs) Handles pictureD6.MouseLeave
@@ -333,18 +333,18 @@ Partial Public Class Xplosion
 				MsgBox("Illegal move", MsgBoxStyle.Exclamation, "Xplosion says")
 			End If
 		ElseIf e.Button = System.Windows.Forms.MouseButtons.Right Then
-			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim tz As String
+			Dim zet As PictureBox : zet = DirectCast(sender, PictureBox) : Dim ix As Long : ix = MatrixPos4KwadrantMember(CType(zet.Tag, String)) : Dim val As String : val = "" : Dim MsgToShow As String
 			Select Case GameState.MatrixPos(ix).Kleur
 				Case "Wit" : val = "White"
 				Case "Zwart" : val = "Black"
 				Case "Geen" : val = "None"
 			End Select
-			tz = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
-			MsgBox(tz, MsgBoxStyle.Information, "Field Properties:")
+			MsgToShow = "Field : " + GameState.MatrixPos(ix).Veld + vbLf + "Owner : " + val + vbLf + "Current Value : " + CStr(GameState.MatrixPos(ix).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(ix).Max)
+			MsgBox(MsgToShow, MsgBoxStyle.Information, "Field Properties:")
 		End If
 	End Sub
 	Private Sub vD6_MouseHover(sender As Object, e As EventArgs) Handles pictureD6.MouseHover
-		If Not (Focuskader.Visible) Then Dim zets As PictureBox : zets = DirectCast(sender, PictureBox) : SetDropToegestaanJN(zets)
+		If Not (Focuskader.Visible) Then Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	''' <summary>
@@ -352,7 +352,7 @@ Partial Public Class Xplosion
 	''' squares.
 	''' </summary>
 	Private Sub vD7_MouseEnter(sender As Object, e As EventArgs) Handles pictureD7.MouseEnter
-		Dim c As PictureBox : c = DirectCast(sender, PictureBox) : SetDropToegestaanJN(c)
+		Dim Source As PictureBox : Source = DirectCast(sender, PictureBox) : SetDropToegestaanJN(Source)
 	End Sub
 
 	Private Sub vD7_Mouseleave(sender As Object, e As EventArgs) Handles pictureD7.MouseLeave

@@ -59,25 +59,25 @@ Partial Public Class Xplosion
                 Exit Sub
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim PV As System.Windows.Forms.PictureBox = sender
-            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(PV.Tag)
+            Dim Source As System.Windows.Forms.PictureBox = sender
+            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(Source.Tag)
             ' Stays empty if Kleur is none of "Wit", "Zwart" or "Geen". The Owner line then shows
             ' nothing after the colon.
-            Dim sgw As String = ""
+            Dim Color As String = ""
             Select Case GameState.MatrixPos(idx_MatrixPos).Kleur
                 Case "Wit"
-                    sgw = "White"
+                    Color = "White"
                 Case "Zwart"
-                    sgw = "Black"
+                    Color = "Black"
                 Case "Geen"
-                    sgw = "None"
+                    Color = "None"
             End Select
             ' Waarde and Max go through CStr because + with a non-string operand would try numeric
             ' addition instead of joining text. Veld is joined without CStr, so it has to be a
             ' String already. For example, Waarde 2 and Max 3 give the lines "Current Value : 2"
             ' and "Maximum Value : 3", separated by vbLf.
             Dim str$ = "Field : " + GameState.MatrixPos(idx_MatrixPos).Veld _
-                + vbLf + "Owner : " + sgw + vbLf + "Current Value : " _
+                + vbLf + "Owner : " + Color + vbLf + "Current Value : " _
                 + CStr(GameState.MatrixPos(idx_MatrixPos).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(idx_MatrixPos).Max)
             MsgBox(str, MsgBoxStyle.Information, "Field Properties:")
         End If
@@ -144,19 +144,19 @@ Partial Public Class Xplosion
                 Exit Sub
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim PV As System.Windows.Forms.PictureBox = sender
-            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(PV.Tag)
-            Dim sgw As String = ""
+            Dim Source As System.Windows.Forms.PictureBox = sender
+            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(Source.Tag)
+            Dim Color As String = ""
             Select Case GameState.MatrixPos(idx_MatrixPos).Kleur
                 Case "Wit"
-                    sgw = "White"
+                    Color = "White"
                 Case "Zwart"
-                    sgw = "Black"
+                    Color = "Black"
                 Case "Geen"
-                    sgw = "None"
+                    Color = "None"
             End Select
             Dim str$ = "Field : " + GameState.MatrixPos(idx_MatrixPos).Veld _
-                + vbLf + "Owner : " + sgw + vbLf + "Current Value : " _
+                + vbLf + "Owner : " + Color + vbLf + "Current Value : " _
                 + CStr(GameState.MatrixPos(idx_MatrixPos).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(idx_MatrixPos).Max)
             MsgBox(str, MsgBoxStyle.Information, "Field Properties:")
         End If
@@ -213,19 +213,19 @@ Partial Public Class Xplosion
                 Exit Sub
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim PV As System.Windows.Forms.PictureBox = sender
-            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(PV.Tag)
-            Dim sgw As String = ""
+            Dim Source As System.Windows.Forms.PictureBox = sender
+            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(Source.Tag)
+            Dim Color As String = ""
             Select Case GameState.MatrixPos(idx_MatrixPos).Kleur
                 Case "Wit"
-                    sgw = "White"
+                    Color = "White"
                 Case "Zwart"
-                    sgw = "Black"
+                    Color = "Black"
                 Case "Geen"
-                    sgw = "None"
+                    Color = "None"
             End Select
             Dim str$ = "Field : " + GameState.MatrixPos(idx_MatrixPos).Veld _
-                + vbLf + "Owner : " + sgw + vbLf + "Current Value : " _
+                + vbLf + "Owner : " + Color + vbLf + "Current Value : " _
                 + CStr(GameState.MatrixPos(idx_MatrixPos).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(idx_MatrixPos).Max)
             MsgBox(str, MsgBoxStyle.Information, "Field Properties:")
         End If
@@ -276,19 +276,19 @@ Partial Public Class Xplosion
                 Exit Sub
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim PV As System.Windows.Forms.PictureBox = sender
-            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(PV.Tag)
-            Dim sgw As String = ""
+            Dim Source As System.Windows.Forms.PictureBox = sender
+            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(Source.Tag)
+            Dim Color As String = ""
             Select Case GameState.MatrixPos(idx_MatrixPos).Kleur
                 Case "Wit"
-                    sgw = "White"
+                    Color = "White"
                 Case "Zwart"
-                    sgw = "Black"
+                    Color = "Black"
                 Case "Geen"
-                    sgw = "None"
+                    Color = "None"
             End Select
             Dim str$ = "Field : " + GameState.MatrixPos(idx_MatrixPos).Veld _
-                + vbLf + "Owner : " + sgw + vbLf + "Current Value : " _
+                + vbLf + "Owner : " + Color + vbLf + "Current Value : " _
                 + CStr(GameState.MatrixPos(idx_MatrixPos).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(idx_MatrixPos).Max)
             MsgBox(str, MsgBoxStyle.Information, "Field Properties:")
         End If
@@ -339,19 +339,19 @@ Partial Public Class Xplosion
                 Exit Sub
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim PV As System.Windows.Forms.PictureBox = sender
-            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(PV.Tag)
-            Dim sgw As String = ""
+            Dim Source As System.Windows.Forms.PictureBox = sender
+            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(Source.Tag)
+            Dim Color As String = ""
             Select Case GameState.MatrixPos(idx_MatrixPos).Kleur
                 Case "Wit"
-                    sgw = "White"
+                    Color = "White"
                 Case "Zwart"
-                    sgw = "Black"
+                    Color = "Black"
                 Case "Geen"
-                    sgw = "None"
+                    Color = "None"
             End Select
             Dim str$ = "Field : " + GameState.MatrixPos(idx_MatrixPos).Veld _
-                + vbLf + "Owner : " + sgw + vbLf + "Current Value : " _
+                + vbLf + "Owner : " + Color + vbLf + "Current Value : " _
                 + CStr(GameState.MatrixPos(idx_MatrixPos).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(idx_MatrixPos).Max)
             MsgBox(str, MsgBoxStyle.Information, "Field Properties:")
         End If
@@ -402,19 +402,19 @@ Partial Public Class Xplosion
                 Exit Sub
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim PV As System.Windows.Forms.PictureBox = sender
-            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(PV.Tag)
-            Dim sgw As String = ""
+            Dim Source As System.Windows.Forms.PictureBox = sender
+            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(Source.Tag)
+            Dim Color As String = ""
             Select Case GameState.MatrixPos(idx_MatrixPos).Kleur
                 Case "Wit"
-                    sgw = "White"
+                    Color = "White"
                 Case "Zwart"
-                    sgw = "Black"
+                    Color = "Black"
                 Case "Geen"
-                    sgw = "None"
+                    Color = "None"
             End Select
             Dim str$ = "Field : " + GameState.MatrixPos(idx_MatrixPos).Veld _
-                + vbLf + "Owner : " + sgw + vbLf + "Current Value : " _
+                + vbLf + "Owner : " + Color + vbLf + "Current Value : " _
                 + CStr(GameState.MatrixPos(idx_MatrixPos).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(idx_MatrixPos).Max)
             MsgBox(str, MsgBoxStyle.Information, "Field Properties:")
         End If
@@ -465,19 +465,19 @@ Partial Public Class Xplosion
                 Exit Sub
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim PV As System.Windows.Forms.PictureBox = sender
-            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(PV.Tag)
-            Dim sgw As String = ""
+            Dim Source As System.Windows.Forms.PictureBox = sender
+            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(Source.Tag)
+            Dim Color As String = ""
             Select Case GameState.MatrixPos(idx_MatrixPos).Kleur
                 Case "Wit"
-                    sgw = "White"
+                    Color = "White"
                 Case "Zwart"
-                    sgw = "Black"
+                    Color = "Black"
                 Case "Geen"
-                    sgw = "None"
+                    Color = "None"
             End Select
             Dim str$ = "Field : " + GameState.MatrixPos(idx_MatrixPos).Veld _
-                + vbLf + "Owner : " + sgw + vbLf + "Current Value : " _
+                + vbLf + "Owner : " + Color + vbLf + "Current Value : " _
                 + CStr(GameState.MatrixPos(idx_MatrixPos).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(idx_MatrixPos).Max)
             MsgBox(str, MsgBoxStyle.Information, "Field Properties:")
         End If
@@ -528,19 +528,19 @@ Partial Public Class Xplosion
                 Exit Sub
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim PV As System.Windows.Forms.PictureBox = sender
-            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(PV.Tag)
-            Dim sgw As String = ""
+            Dim Source As System.Windows.Forms.PictureBox = sender
+            Dim idx_MatrixPos As Long = MatrixPos4KwadrantMember(Source.Tag)
+            Dim Color As String = ""
             Select Case GameState.MatrixPos(idx_MatrixPos).Kleur
                 Case "Wit"
-                    sgw = "White"
+                    Color = "White"
                 Case "Zwart"
-                    sgw = "Black"
+                    Color = "Black"
                 Case "Geen"
-                    sgw = "None"
+                    Color = "None"
             End Select
             Dim str$ = "Field : " + GameState.MatrixPos(idx_MatrixPos).Veld _
-                + vbLf + "Owner : " + sgw + vbLf + "Current Value : " _
+                + vbLf + "Owner : " + Color + vbLf + "Current Value : " _
                 + CStr(GameState.MatrixPos(idx_MatrixPos).Waarde) + vbLf + "Maximum Value : " + CStr(GameState.MatrixPos(idx_MatrixPos).Max)
             MsgBox(str, MsgBoxStyle.Information, "Field Properties:")
         End If

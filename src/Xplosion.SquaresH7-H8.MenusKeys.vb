@@ -9,32 +9,32 @@ Partial Public Class Xplosion
 
         End If
 
-        Dim dummy As String
+        Dim MsgToShow As String
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
             If GameState.ZetMetMuisToegestaan = True Then
 
-                Dim dummy_pb As PictureBox = CType(sender, PictureBox)
+                Dim Source As PictureBox = CType(sender, PictureBox)
                 ' Target_Move is set before PerformClick because PerformClick runs the button's
                 ' Click handlers at once.
-                GameState.Target_Move = dummy_pb.Tag
+                GameState.Target_Move = Source.Tag
                 btn_make_move.PerformClick()
                 focuskader.Visible = False
                 ' Reset so a later left click does not make a move again until the flag is set
                 ' anew.
                 GameState.ZetMetMuisToegestaan = False
             Else
-                Dim dummy_pb As PictureBox = CType(sender, PictureBox)
-                GameState.Target_Move = dummy_pb.Tag
+                Dim Source As PictureBox = CType(sender, PictureBox)
+                GameState.Target_Move = Source.Tag
 
                 'onderzoek of zet is toegestaan om op te zette de sound, anders fout. Word slechts 1 keer
                 'in Game_turn gedaan, het later om niet meteen groep te vergroten
-                Dim dummy_PosNMR As Long
-                dummy_PosNMR = MatrixPos4KwadrantMember(GameState.Target_Move)
+                Dim Pos4MatrixPos As Long
+                Pos4MatrixPos = MatrixPos4KwadrantMember(GameState.Target_Move)
                 ' A move is legal only on an unowned field or on one the current player already
                 ' owns; a legal move does nothing more here.
-                If GameState.MatrixPos(dummy_PosNMR).Kleur = "Geen" Or GameState.MatrixPos(dummy_PosNMR).Kleur = GameState.CurrentPlayer Then
+                If GameState.MatrixPos(Pos4MatrixPos).Kleur = "Geen" Or GameState.MatrixPos(Pos4MatrixPos).Kleur = GameState.CurrentPlayer Then
                     'geen foute zet 
 
                 Else
@@ -44,12 +44,12 @@ Partial Public Class Xplosion
                 End If
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim dummypb As PictureBox = CType(sender, PictureBox)
-            Dim dummyPosNMR As Long = MatrixPos4KwadrantMember(dummypb.Tag)
+            Dim Source As PictureBox = CType(sender, PictureBox)
+            Dim PosInMatrix As Long = MatrixPos4KwadrantMember(Source.Tag)
             ' Stays empty if Kleur holds a value other than the three below, so the owner line
             ' shows nothing.
             Dim kleur As String = ""
-            Select Case GameState.MatrixPos(dummyPosNMR).Kleur
+            Select Case GameState.MatrixPos(PosInMatrix).Kleur
                 Case "Wit"
                     kleur = "White"
                 Case "Zwart"
@@ -57,9 +57,9 @@ Partial Public Class Xplosion
                 Case "Geen"
                     kleur = "None"
             End Select
-            dummy = "Field : " & GameState.MatrixPos(dummyPosNMR).Veld & vbLf & "Owner : " & kleur & vbLf & "Current Value : " & GameState.MatrixPos(dummyPosNMR).Waarde & vbLf & "Maximum Value : " & GameState.MatrixPos(dummyPosNMR).Max
+            MsgToShow = "Field : " & GameState.MatrixPos(PosInMatrix).Veld & vbLf & "Owner : " & kleur & vbLf & "Current Value : " & GameState.MatrixPos(PosInMatrix).Waarde & vbLf & "Maximum Value : " & GameState.MatrixPos(PosInMatrix).Max
 
-            MsgBox(dummy, vbOKOnly Or vbInformation, "Field Properties:")
+            MsgBox(MsgToShow, vbOKOnly Or vbInformation, "Field Properties:")
 
 
         End If
@@ -70,8 +70,8 @@ Partial Public Class Xplosion
         ' Only checked while the focus frame is hidden, so hovering does not redo the check for a
         ' frame already shown.
         If focuskader.Visible = False Then
-            Dim dumpb As PictureBox = CType(sender, PictureBox)
-            SetDropToegestaanJN(dumpb)
+            Dim Source As PictureBox = CType(sender, PictureBox)
+            SetDropToegestaanJN(Source)
         End If
     End Sub
 
@@ -79,8 +79,8 @@ Partial Public Class Xplosion
     ''' Unlike vH7, the drop check runs on every entry, whether or not the frame is shown.
     ''' </summary>
     Private Sub vH8_MouseEnter(sender As Object, e As System.EventArgs) Handles PictureH8.MouseEnter
-        Dim dumpb As PictureBox = CType(sender, PictureBox)
-        SetDropToegestaanJN(dumpb)
+        Dim Source As PictureBox = CType(sender, PictureBox)
+        SetDropToegestaanJN(Source)
     End Sub
 
     Private Sub vH8_Mouseleave(sender As Object, e As System.EventArgs) Handles PictureH8.MouseLeave
@@ -97,26 +97,26 @@ Partial Public Class Xplosion
 
         End If
 
-        Dim dummy As String
+        Dim MsgToShow As String
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             If GameState.ZetMetMuisToegestaan = True Then
-                Dim dummy_pb As PictureBox = CType(sender, PictureBox)
-                GameState.Target_Move = dummy_pb.Tag
+                Dim Source As PictureBox = CType(sender, PictureBox)
+                GameState.Target_Move = Source.Tag
                 btn_make_move.PerformClick()
                 focuskader.Visible = False
                 GameState.ZetMetMuisToegestaan = False
             Else
-                Dim dummy_pb As PictureBox = CType(sender, PictureBox)
-                GameState.Target_Move = dummy_pb.Tag
+                Dim Source As PictureBox = CType(sender, PictureBox)
+                GameState.Target_Move = Source.Tag
 
                 'onderzoek of zet is toegestaan om op te zette de sound, anders fout. Word slechts 1 keer
                 'in Game_turn gedaan, het later om niet meteen groep te vergroten
-                Dim dummy_PosNMR As Long
-                dummy_PosNMR = MatrixPos4KwadrantMember(GameState.Target_Move)
+                Dim Pos4MatrixPos As Long
+                Pos4MatrixPos = MatrixPos4KwadrantMember(GameState.Target_Move)
                 ' Same rule as for vH7: only an unowned field or one owned by the current player
                 ' is legal.
-                If GameState.MatrixPos(dummy_PosNMR).Kleur = "Geen" Or GameState.MatrixPos(dummy_PosNMR).Kleur = GameState.CurrentPlayer Then
+                If GameState.MatrixPos(Pos4MatrixPos).Kleur = "Geen" Or GameState.MatrixPos(Pos4MatrixPos).Kleur = GameState.CurrentPlayer Then
                     'Ok geen foute zet 
 
                 Else
@@ -126,10 +126,10 @@ Partial Public Class Xplosion
                 End If
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim dummypb As PictureBox = CType(sender, PictureBox)
-            Dim dummyPosNMR As Long = MatrixPos4KwadrantMember(dummypb.Tag)
+            Dim Source As PictureBox = CType(sender, PictureBox)
+            Dim PosInMatrix As Long = MatrixPos4KwadrantMember(Source.Tag)
             Dim kleur As String = ""
-            Select Case GameState.MatrixPos(dummyPosNMR).Kleur
+            Select Case GameState.MatrixPos(PosInMatrix).Kleur
                 Case "Wit"
                     kleur = "White"
                 Case "Zwart"
@@ -138,10 +138,10 @@ Partial Public Class Xplosion
                     kleur = "None"
             End Select
 
-            dummy = "Field : " & GameState.MatrixPos(dummyPosNMR).Veld & vbLf & "Owner : " & kleur & vbLf & "Current Value : " & GameState.MatrixPos(dummyPosNMR).Waarde & vbLf & "Maximum Value : " & GameState.MatrixPos(dummyPosNMR).Max
+            MsgToShow = "Field : " & GameState.MatrixPos(PosInMatrix).Veld & vbLf & "Owner : " & kleur & vbLf & "Current Value : " & GameState.MatrixPos(PosInMatrix).Waarde & vbLf & "Maximum Value : " & GameState.MatrixPos(PosInMatrix).Max
 
 
-            MsgBox(dummy, vbOKOnly Or vbInformation, "Field Properties:")
+            MsgBox(MsgToShow, vbOKOnly Or vbInformation, "Field Properties:")
 
 
         End If
@@ -150,8 +150,8 @@ Partial Public Class Xplosion
     Private Sub vH8_MouseHover(sender As Object, e As System.EventArgs) Handles PictureH8.MouseHover
 
         If focuskader.Visible = False Then
-            Dim dumpb As PictureBox = CType(sender, PictureBox)
-            SetDropToegestaanJN(dumpb)
+            Dim Source As PictureBox = CType(sender, PictureBox)
+            SetDropToegestaanJN(Source)
         End If
     End Sub
 
