@@ -787,13 +787,11 @@ KiesSpelFase:
         Next
     End Sub
     Public Sub ZetRestOpUitgebrand()
-        Dim iRix As Long = 0
         Dim counter As Long = 0
 
         For counter = 0 To 63
             If MatrixPos(counter).Waarde >= MatrixPos(counter).Max Then
-                iRix = counter
-                UpdateNaarUitgebrand(iRix)
+                UpdateNaarUitgebrand(counter)
             End If
 
         Next
@@ -887,16 +885,16 @@ KiesSpelFase:
         ' A single pass in index order. A square pushed to Max by a neighbour at a lower index
         ' that was already scanned is handled in this same pass. One at a higher index waits for
         ' the next call. A True result therefore means another pass may be needed.
-        For Will As Integer = 0 To 63
+        For iVeld As Integer = 0 To 63
             If UserInterrupt Then
                 Return False
             End If
 
-            If MatrixPos(Will).Waarde >= MatrixPos(Will).Max Then 'XplosionInitiate
+            If MatrixPos(iVeld).Waarde >= MatrixPos(iVeld).Max Then 'XplosionInitiate
 
                 For Each rij In Xplosion.Controls.OfType(Of PictureBox)()
-                    If rij.Tag = MatrixPos(Will).Veld Then
-                        If MatrixPos(Will).Achtergrond = "vlakwit" Then
+                    If rij.Tag = MatrixPos(iVeld).Veld Then
+                        If MatrixPos(iVeld).Achtergrond = "vlakwit" Then
                             rij.Image = graphics.cloud_on_white.Image
                         Else
                             rij.Image = graphics.cloud_on_black.Image
@@ -905,11 +903,11 @@ KiesSpelFase:
 
                     End If
                 Next
-                brief_msg(MatrixPos(Will).Veld & " exploding!")
+                brief_msg(MatrixPos(iVeld).Veld & " exploding!")
 
                 lxpled = True
                 'Note: The surounding neighbours are kept in comma delimited
-                MultiExplosion = Buren.item(MatrixPos(Will).Veld)
+                MultiExplosion = Buren.item(MatrixPos(iVeld).Veld)
                 ExplodeTo = MultiExplosion.Split(",")
                 For Each ExploEl In ExplodeTo
                     ' Buren holds 1-based square numbers as a comma-separated string, so 1 is
@@ -930,8 +928,8 @@ KiesSpelFase:
                 Next
 
                 ' The square is emptied only after all its neighbours have received their stones.
-                MatrixPos(Will).Waarde = 0
-                MatrixPos(Will).Kleur = "Geen"
+                MatrixPos(iVeld).Waarde = 0
+                MatrixPos(iVeld).Kleur = "Geen"
 
 
                 For Each rij In Xplosion.Controls.OfType(Of PictureBox)()
@@ -939,9 +937,9 @@ KiesSpelFase:
                         Return False
                     End If
 
-                    If rij.Tag = MatrixPos(Will).Veld Then
+                    If rij.Tag = MatrixPos(iVeld).Veld Then
                         'LeeguitSlaan verhaal zetten
-                        If MatrixPos(Will).Achtergrond = "vlakwit" Then
+                        If MatrixPos(iVeld).Achtergrond = "vlakwit" Then
                             rij.Image = graphics.vlakwit.Image
                         Else
                             rij.Image = graphics.vlakzwart.Image
@@ -968,7 +966,7 @@ KiesSpelFase:
         Dim FieldMatrixIX As Long
 
         Dim KwadrantCounter As Long = -1
-        Dim ExplodeInto As String()
+        Dim KwadrantVelden As String()
         Dim tellerWit As Long
         Dim tellerZwart As Long
         Dim tellerGeen As Long
@@ -981,8 +979,8 @@ KiesSpelFase:
             tellerGeen = 0
             aantalXplodeWit = 0
             aantalXplodeZwart = 0
-            ExplodeInto = kw.Velden.Split(",")
-            For Each mp In ExplodeInto
+            KwadrantVelden = kw.Velden.Split(",")
+            For Each mp In KwadrantVelden
                 FieldMatrixIX = MatrixPos4KwadrantMember(mp)
 
                 Select Case MatrixPos(FieldMatrixIX).Kleur
@@ -1007,7 +1005,7 @@ KiesSpelFase:
                 Kwadrant(KwadrantCounter).AantalXplWit = aantalXplodeWit
                 Kwadrant(KwadrantCounter).AantalXplZwart = aantalXplodeZwart
             Next
-            ExplodeInto = Nothing
+            KwadrantVelden = Nothing
         Next
     End Sub
 
@@ -1306,7 +1304,7 @@ KiesSpelFase:
             ' MatrixPosSaved is indexed as (slot, square). A slot is free when the RIX_ID of its
             ' first square is 0. RestorePointSequence is increased before use and starts from 0,
             ' so 0 is never a real ID.
-            For iVrij As Integer = CInt(MatrixPosSaved.GetLowerBound(0)) To CInt(MatrixPosSaved.GetUpperBound(0))
+            For iVrij As Integer = MatrixPosSaved.GetLowerBound(0) To MatrixPosSaved.GetUpperBound(0)
                 If MatrixPosSaved(iVrij, 0).RIX_ID = 0 Then 'Vrije RIX_ID aangetroffen
                     iBackupIx = iVrij
                     Exit For
@@ -1318,7 +1316,7 @@ KiesSpelFase:
             If iBackupIx = -1 Then 'dus geen ID=0 is aangetroffen
                 Dim i0 As Long
                 Dim FKfound As Boolean
-                For i0 = CInt(MatrixPosSaved.GetLowerBound(0)) To CInt(MatrixPosSaved.GetUpperBound(0))
+                For i0 = MatrixPosSaved.GetLowerBound(0) To MatrixPosSaved.GetUpperBound(0)
                     'Kijk of ID_RIX een parent heeft
                     FKfound = ID_RIXhasParent(MatrixPosSaved(i0, 0).RIX_ID)
                     If Not FKfound Then

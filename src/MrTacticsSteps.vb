@@ -544,32 +544,32 @@ Module MrTacticsSteps
 
         TryEscapeToCorners = False
 
-        Dim AantalBezette As Long
+        Dim AantalVrijeHoeken As Long
 
         ' Only empty corners with no explosive white neighbour count. The same test is repeated in
         ' the selection pass below and must stay in step with it.
         If MatrixPos(MatrixPos4KwadrantMember("A1")).Kleur = "Geen" And HeeftExplosieveWitteBuurman(MatrixPos(MatrixPos4KwadrantMember("A1")).Veld) = False Then
 
-            AantalBezette += 1
+            AantalVrijeHoeken += 1
         End If
         If MatrixPos(MatrixPos4KwadrantMember("A8")).Kleur = "Geen" And HeeftExplosieveWitteBuurman(MatrixPos(MatrixPos4KwadrantMember("A8")).Veld) = False Then
 
-            AantalBezette += 1
+            AantalVrijeHoeken += 1
         End If
         If MatrixPos(MatrixPos4KwadrantMember("H1")).Kleur = "Geen" And HeeftExplosieveWitteBuurman(MatrixPos(MatrixPos4KwadrantMember("H1")).Veld) = False Then
 
-            AantalBezette += 1
+            AantalVrijeHoeken += 1
         End If
         If MatrixPos(MatrixPos4KwadrantMember("H8")).Kleur = "Geen" And HeeftExplosieveWitteBuurman(MatrixPos(MatrixPos4KwadrantMember("H8")).Veld) = False Then
 
-            AantalBezette += 1
+            AantalVrijeHoeken += 1
         End If
 
         'Kies Rndsector
-        If AantalBezette >= 1 Then
+        If AantalVrijeHoeken >= 1 Then
             ' Picks one of the counted corners uniformly. For example, with 2 eligible corners the
             ' draw is 1 or 2.
-            Dim tmpRndLst As Long = Int(AantalBezette * Rnd()) + 1
+            Dim tmpRndLst As Long = Int(AantalVrijeHoeken * Rnd()) + 1
             Dim tmpRndVeld As Long = 0
 
             If MatrixPos(MatrixPos4KwadrantMember("A1")).Kleur = "Geen" And HeeftExplosieveWitteBuurman(MatrixPos(MatrixPos4KwadrantMember("A1")).Veld) = False Then

@@ -35,13 +35,11 @@ Public Class RollBack
 
     Private Sub btn_undo_Click(sender As Object, e As EventArgs) Handles btn_undo.Click
         Dim lw As ListViewItem
-        Dim devent As String
-        Dim kewl As Integer
+        Dim iBackupIx As Integer
         Dim response As Integer
         Dim strmsgboxwarning As String
         Try
-            kewl = -1
-            devent = ""
+            iBackupIx = -1
             ' With no row selected, Item(0) throws and the Catch below reports it.
             lw = lv.SelectedItems.Item(0)
 
@@ -68,12 +66,12 @@ Public Class RollBack
                         ' Column 0 of each saved row carries the restore point ID. The first
                         ' matching row is used.
                         If MatrixPosSaved(jdx, 0).RIX_ID = w.ID Then
-                            kewl = jdx
+                            iBackupIx = jdx
                             Exit For
                         End If
                     Next
 
-                    If kewl = -1 Then
+                    If iBackupIx = -1 Then
                         MsgBox("Unexpected Error. Could not find " & lw.Text & " in the saved positions. Bailing out..", MsgBoxStyle.Critical, "Error detected:")
                         Exit Sub
                     End If
@@ -81,9 +79,9 @@ Public Class RollBack
                     ' Squares are indexed 0 to 63. Only squares with a non-zero saved Waarde are
                     ' redrawn, so this relies on ResetBoard having run first.
                     For kdx = 0 To 63
-                        MatrixPos(kdx).Kleur = MatrixPosSaved(kewl, kdx).Kleur
-                        MatrixPos(kdx).Waarde = MatrixPosSaved(kewl, kdx).Waarde
-                        If MatrixPosSaved(kewl, kdx).Waarde <> 0 Then RestoreVeld(kdx, MatrixPos(kdx).Veld)
+                        MatrixPos(kdx).Kleur = MatrixPosSaved(iBackupIx, kdx).Kleur
+                        MatrixPos(kdx).Waarde = MatrixPosSaved(iBackupIx, kdx).Waarde
+                        If MatrixPosSaved(iBackupIx, kdx).Waarde <> 0 Then RestoreVeld(kdx, MatrixPos(kdx).Veld)
                     Next kdx
 
                     If w.MoveMadeBy = "White" Then

@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System.Media
 
 Partial Public Class Xplosion
     Inherits System.Windows.Forms.Form

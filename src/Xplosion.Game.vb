@@ -13,12 +13,11 @@ Partial Public Class Xplosion
 
             If GameState.WhiteWaiting4Move Or (rb_man_to_man.Checked = True And GameState.BlackWaiting4Move = True) Then
 
-                Dim PakVorigeRuitPicthernaam As String = p.Tag
-                Dim PakVorigeMatrixPos As Long = MainMod.MatrixPos4KwadrantMember(PakVorigeRuitPicthernaam)
+                Dim PosInMatrix As Long = MainMod.MatrixPos4KwadrantMember(p.Tag)
 
                 Select Case GameState.CurrentPlayer
                     Case "Zwart"
-                        If GameState.MatrixPos(PakVorigeMatrixPos).Kleur = "Zwart" Or GameState.MatrixPos(PakVorigeMatrixPos).Kleur = "Geen" Then
+                        If GameState.MatrixPos(PosInMatrix).Kleur = "Zwart" Or GameState.MatrixPos(PosInMatrix).Kleur = "Geen" Then
                             Cursor = GameState.BlackCursor
                             ' Making p the parent places the frame at 0,0 inside this square, and
                             ' its transparent background shows the square underneath.
@@ -35,7 +34,7 @@ Partial Public Class Xplosion
                             GameState.ZetMetMuisToegestaan = False
                         End If
                     Case "Wit"
-                        If GameState.MatrixPos(PakVorigeMatrixPos).Kleur = "Wit" Or GameState.MatrixPos(PakVorigeMatrixPos).Kleur = "Geen" Then
+                        If GameState.MatrixPos(PosInMatrix).Kleur = "Wit" Or GameState.MatrixPos(PosInMatrix).Kleur = "Geen" Then
                             Cursor = GameState.WhiteCursor
                             focuskader.Parent = p
                             focuskader.Top = 0

@@ -1,4 +1,3 @@
-Imports System.Windows.Forms.PictureBox
 Partial Public Class Xplosion
     Inherits System.Windows.Forms.Form
 

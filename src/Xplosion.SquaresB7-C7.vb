@@ -1,4 +1,3 @@
-Imports System.Media
 Partial Public Class Xplosion
     Inherits System.Windows.Forms.Form
 
