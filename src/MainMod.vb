@@ -384,8 +384,8 @@ KiesSpelFase:
                     SectorArray(aantalEvents) = Array.IndexOf(Kwadrant, k)
                 End If
             Next
-            ' With one or no white-free sector, every sector is appended as well. This gives the
-            ' random draw at least two candidates.
+            ' With two or fewer white-free sectors (aantalEvents is the last index), every sector
+            ' is appended as well. This gives the random draw at least twelve candidates.
             If aantalEvents <= 1 Then
                 For Each k In Kwadrant
                     aantalEvents += 1
@@ -395,14 +395,6 @@ KiesSpelFase:
 
             End If
 
-            If aantalEvents <= 1 Then
-                For Each k In Kwadrant
-                    aantalEvents += 1
-                    ReDim Preserve SectorArray(0 To aantalEvents)
-                    SectorArray(aantalEvents) = Array.IndexOf(Kwadrant, k)
-                Next
-
-            End If
             If BeginSpelVelden1 = "" Then
                 ' Draws one of the collected sectors, each entry with the same chance, and takes its
                 ' index into Kwadrant.
